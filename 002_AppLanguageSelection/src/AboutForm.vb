@@ -1,0 +1,31 @@
+Imports System.IO
+Imports System.Reflection
+
+
+Public Class AboutForm
+
+    Private Sub frmAbout_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+
+        ' The publish date shown is the executing assembly file's last write time, as a local
+        ' short date.
+        Dim AssemblyLastWriteTime = File.GetLastWriteTime(Reflection.Assembly.GetExecutingAssembly().Location).ToShortDateString
+        lblVersion.Text = "Version: " & My.Application.Info.Version.ToString
+        lblPublishDate.Text = "Publish Date: " & AssemblyLastWriteTime
+        lblCopyright.Text = My.Application.Info.Copyright
+        lblKernelVers.Text = "Kernel Version: " & CStr(ScreenHelpers.Channels(1).KernelVersion())
+
+    End Sub
+
+    Private Sub lblCopyright_MouseClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseClick, PictureBox1.MouseClick, lblPublishDate.MouseClick, lblVersion.MouseClick, lblCopyright.MouseClick
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' KeyPreview is on, so any key closes the form even while a child control has focus.
+    ''' </summary>
+    Private Sub frmAbout_KeyDown(sender As Object, e As KeyEventArgs) Handles MyBase.KeyDown
+        Me.Close()
+    End Sub
+
+
+End Class

@@ -1,0 +1,68 @@
+// Kernel classes that Module1 reads and writes through pointers. The decompiled routines reach
+// their data by fixed byte offsets of the 32-bit build, so each class here is an opaque block of
+// that size; named fields stand only where the code names them.
+using System.Runtime.InteropServices;
+
+namespace eRCM_Kernel
+{
+	[StructLayout(LayoutKind.Sequential, Size = 4)]
+	public struct classMain
+	{
+		[StructLayout(LayoutKind.Sequential, Size = 84)]
+		public struct ProSimDataTable { }
+	}
+
+	[StructLayout(LayoutKind.Explicit, Size = 145000)]
+	public unsafe partial struct classZMethods
+	{
+		[StructLayout(LayoutKind.Sequential, Size = 12)]
+		public struct ProSimPreCalcAllDataType { }
+
+		[StructLayout(LayoutKind.Sequential, Size = 4)]
+		public struct ProSimPreCalcDataType { }
+
+		[StructLayout(LayoutKind.Sequential, Size = 104)]
+		public struct ProSimPreCalcDataType2 { }
+	}
+
+	[StructLayout(LayoutKind.Sequential, Size = 4)]
+	public struct classKernel { }
+
+	[StructLayout(LayoutKind.Sequential, Size = 278340)]
+	public unsafe struct classNetRodLoads
+	{
+		public classMain* TheClassMainObj;
+		public classGenericFunctions* TheClassGenericFunctions;
+		public classKernel* TheClassKernelObj;
+	}
+
+	[StructLayout(LayoutKind.Sequential, Size = 4)]
+	public struct classGenericFunctions { }
+
+	public unsafe struct classMethodologies
+	{
+		public classMain* TheClassMainObj;
+		public classKernel* TheClassKernelObj;
+		public classNetRodLoads* TheClassNetRodLoadsObj;
+		public classOEMSpecific* TheClassOEMSpecific;
+		public classGenericFunctions* TheClassGenericFunctions;
+		public classZMethods* TheclassZMethodsObj;
+	}
+
+	[StructLayout(LayoutKind.Sequential, Size = 8)]
+	public struct classOEMSpecific { }
+
+	[StructLayout(LayoutKind.Sequential, Size = 8)]
+	public struct classStonerExports { }
+
+	[StructLayout(LayoutKind.Sequential, Size = 123500)]
+	public struct MMSUnit { }
+
+	/// <summary>The wrapper's first word holds its stream-calculator reference.</summary>
+	[StructLayout(LayoutKind.Sequential, Size = 4)]
+	public struct ProSimLibWrapper { }
+
+	/// <summary>A 4-byte gcroot slot that keeps the stream calculator alive.</summary>
+	[StructLayout(LayoutKind.Sequential, Size = 4)]
+	public struct ProSimLibRef { }
+}

@@ -1068,7 +1068,7 @@ internal partial class Module1
 	/// <summary>
 	/// If one argument is NaN, the other is returned. For example, fmin(NaN, 2) gives 2.
 	/// </summary>
-	[DllImport("libc", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
+	[DllImport("libm.so.6", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern double fmin(double p0, double p1);
@@ -1086,7 +1086,7 @@ internal partial class Module1
 	/// The sign is kept on both parts. For example, modf(-3.75, &amp;ip) returns -0.75 and sets ip
 	/// to -3.
 	/// </summary>
-	[DllImport("libc", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
+	[DllImport("libm.so.6", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern unsafe double modf(double p0, double* p1);
@@ -1099,7 +1099,7 @@ internal partial class Module1
 	/// <summary>
 	/// A NaN argument is ignored in the same way. For example, fmax(NaN, -1) gives -1.
 	/// </summary>
-	[DllImport("libc", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
+	[DllImport("libm.so.6", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern double fmax(double p0, double p1);
@@ -1174,7 +1174,7 @@ internal partial class Module1
 	/// <summary>
 	/// Only the sign of p1 is used, so copysign(3, -0.0) gives -3.
 	/// </summary>
-	[DllImport("libc", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
+	[DllImport("libm.so.6", SetLastError = true, CallingConvention = CallingConvention.Cdecl)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]
 	[SuppressUnmanagedCodeSecurity]
 	internal static extern double copysign(double p0, double p1);

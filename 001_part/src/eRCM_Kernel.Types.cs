@@ -12,9 +12,14 @@ namespace eRCM_Kernel
 		public struct ProSimDataTable { }
 	}
 
-	[StructLayout(LayoutKind.Explicit, Size = 145000)]
+	[StructLayout(LayoutKind.Explicit, Size = 146232)]
 	public unsafe partial struct classZMethods
 	{
+		/// <summary>Mole fractions of the seven mixes, 22 slots a mix, 1-based like the per-mix
+		/// component copies that ciy makes (slot i is the mix's i-th component); ciz reads them.</summary>
+		[FieldOffset(145000)]
+		public fixed double MoleFractions[7 * 22];
+
 		[StructLayout(LayoutKind.Sequential, Size = 12)]
 		public struct ProSimPreCalcAllDataType { }
 

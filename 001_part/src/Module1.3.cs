@@ -466,7 +466,7 @@ internal partial class Module1
 			do
 			{
 				cek(_First);
-				_First = (oo*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -492,7 +492,7 @@ internal partial class Module1
 			do
 			{
 				btu(_First);
-				_First = (ip*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -505,7 +505,7 @@ internal partial class Module1
 			do
 			{
 				cel(_First);
-				_First = (ix*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -863,7 +863,7 @@ internal partial class Module1
 			do
 			{
 				cey(_First);
-				_First = (ou*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -925,7 +925,7 @@ internal partial class Module1
 			do
 			{
 				cfh(_First);
-				_First = (oy*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -973,7 +973,7 @@ internal partial class Module1
 			do
 			{
 				cfq(_First);
-				_First = (pc*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}
@@ -1021,7 +1021,7 @@ internal partial class Module1
 			do
 			{
 				cfz(_First);
-				_First = (pg*)((nint)_First + 12);
+				_First = _First + 1;
 			}
 			while (_First != _Last);
 		}

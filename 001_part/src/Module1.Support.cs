@@ -234,7 +234,7 @@ internal partial class Module1
 			_Ptr->_Myres = 7;
 			_Ptr->_Mysize = 0;
 			Reserve(_Ptr, _Val->_Mysize, 2);
-			memmove(*(void**)_Ptr, *(void**)_Val, (_Val->_Mysize + 1) * 2);
+			memmove(drb((gx*)_Ptr), *(void**)_Val, (_Val->_Mysize + 1) * 2);
 			_Ptr->_Mysize = _Val->_Mysize;
 		}
 	}

@@ -247,7 +247,7 @@ Public Class DefineUnitsForm
         End With
 
         If ScreenHelpers.IsDirty = True Then
-            AppHost.Forms2.MainForm.SaveEnergyWaveFile()
+            My.Forms.MainForm.SaveEnergyWaveFile()
             ScreenHelpers.IsDirty = False
         End If
 

@@ -23,12 +23,12 @@ Public Class FlowAdjustForm
         Dim sngOutletPs As Single
         Dim objMsgBox As New ACI_Message_Box.ACIMsgBox
 
-        Dim frmMain As MainForm = AppHost.Forms2.MainForm
+        Dim frmMain As MainForm = My.Forms.MainForm
 
         ' A unit change on this form sets IsDirty, so the main form refreshes its units before its
         ' values are read here.
         If ScreenHelpers.IsDirty = True Then
-            frmMain.RefreshUnits()
+            frmMain.SetUnitValues()
             ScreenHelpers.IsDirty = False
         End If
 
@@ -55,7 +55,7 @@ Public Class FlowAdjustForm
             objMsgBox.Display(ScreenHelpers.Translations.GetString("sBadDesiredFlow"), MsgBoxStyle.OkOnly, ScreenHelpers.Translations.GetString("sMsgBoxTitle"), "", ScreenHelpers.Translations.GetString("sOk"), "", Nothing, Nothing)
             Exit Sub
         End If
-        AppHost.Forms2.MainForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
         sngLowPs = ucMinPsRange.ReturnValue
         sngHighPs = ucMaxPsRange.ReturnValue
         Dim sngOrigMinPs As Single = sngLowPs
@@ -90,7 +90,7 @@ Public Class FlowAdjustForm
             ' Relative flow error, with the grid flow converted to MMscfd to match ucDesiredFlow's
             ' return unit. For example, a target of 10 and a computed 10.02 give +0.002. The check
             ' at the top keeps the divisor above zero.
-            sngFlowError = CSng(ScreenHelpers.Converter.Convert(ScreenHelpers.ParseFloatOrZero(CStr(frmMain.Grid2(1, intOutletRow).Value)), UnitConversion.UnitTypeEnum.TypeFlowRate, ScreenHelpers.Layout.FlowUnit, "MMscfd") / sngDesiredFlow - 1)
+            sngFlowError = CSng(ScreenHelpers.Converter.Convert(ScreenHelpers.ParseFloatOrZero(CStr(frmMain.Grid2(1, intOutletRow).Value)), UnitConversion.UnitTypeEnum.TypeFlowRate, ScreenHelpers.Layout.m_FlowRateUOMs, "MMscfd") / sngDesiredFlow - 1)
 
             ' Within ±0.1% counts as a match. A high flow lowers the upper bound, so this assumes
             ' flow rises with inlet pressure.
@@ -101,7 +101,7 @@ Public Class FlowAdjustForm
             Else
                 ' On a match the chosen inlet keeps the matched pressure and the main case stays
                 ' calculated at it.
-                AppHost.Forms2.MainForm.Cursor = System.Windows.Forms.Cursors.Default
+                My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.Default
                 Exit Sub
             End If
         Next
@@ -111,7 +111,7 @@ Public Class FlowAdjustForm
         ' from the range the user entered.
         ScanForFlow(sngDesiredFlow, sngOrigMinPs, sngOrigMaxPs, intInlet, intOutletRow - 1)
 
-        AppHost.Forms2.MainForm.Cursor = System.Windows.Forms.Cursors.Default
+        My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.Default
 
     End Sub
 
@@ -136,7 +136,7 @@ Public Class FlowAdjustForm
         sngLowDelta = 99999                               ' Low Delta (used for + and - to find the bounds)
         sngHighDelta = 0                                   ' High Delta (used for + and - to find the bounds)
 
-        AppHost.Forms2.MainForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
+        My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
         For intPass = 1 To 2
             For intStep = 0 To 50
 
@@ -144,7 +144,7 @@ Public Class FlowAdjustForm
                 ' current range.
                 sngPs = CSng(sngMinRange + intStep / 50 * (sngMaxRange - sngMinRange))
 
-                With AppHost.Forms2.MainForm
+                With My.Forms.MainForm
                     Select Case intInlet
                         Case 0
                             .ucInlet0.ReturnValue = sngPs
@@ -160,7 +160,7 @@ Public Class FlowAdjustForm
                     .CalcCase()
                     System.Windows.Forms.Application.DoEvents()
 
-                    sngFlow = CSng(ScreenHelpers.Converter.Convert(ScreenHelpers.ParseFloatOrZero(CStr(.Grid2(1, intOutletRow).Value)), UnitConversion.UnitTypeEnum.TypeFlowRate, ScreenHelpers.Layout.FlowUnit, "MMscfd"))
+                    sngFlow = CSng(ScreenHelpers.Converter.Convert(ScreenHelpers.ParseFloatOrZero(CStr(.Grid2(1, intOutletRow).Value)), UnitConversion.UnitTypeEnum.TypeFlowRate, ScreenHelpers.Layout.m_FlowRateUOMs, "MMscfd"))
                 End With
 
                 If sngFlow > sngDesiredFlow And sngFlow < sngLowDelta Then
@@ -181,20 +181,20 @@ Here:
     End Sub
 
     Private Sub ucDesiredFlow_UnitsChanged(ByVal sender As System.Object)
-        ScreenHelpers.Layout.FlowUnit = ucDesiredFlow.DisplayUnit
+        ScreenHelpers.Layout.m_FlowRateUOMs = ucDesiredFlow.DisplayUnit
         ScreenHelpers.IsDirty = True
     End Sub
 
     Private Sub FlowAdjustForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.AtmPressure)
+        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.MarginLeft)
         ComboBox1.SelectedIndex = 0
         ComboBox2.SelectedIndex = 0
 
         ' Set the default units of the unit convert controls
         ucDesiredFlow.DisplayValue = 0
-        ucDesiredFlow.DisplayUnit = ScreenHelpers.Layout.FlowUnit
-        ucMinPsRange.DisplayUnit = ScreenHelpers.Layout.PressureUnit
-        ucMaxPsRange.DisplayUnit = ScreenHelpers.Layout.PressureUnit
+        ucDesiredFlow.DisplayUnit = ScreenHelpers.Layout.m_FlowRateUOMs
+        ucMinPsRange.DisplayUnit = ScreenHelpers.Layout.m_PressureUOMs
+        ucMaxPsRange.DisplayUnit = ScreenHelpers.Layout.m_PressureUOMs
 
         GetPressureRange()
         ucMinPsRange.ReturnValue = sngMinPs
@@ -232,7 +232,7 @@ Here:
         sngMax = 100000000
 
 
-        With AppHost.Forms2.MainForm
+        With My.Forms.MainForm
             For intCol = 1 To (.Grid1.ColumnCount - 1)
                 If .Grid1.Columns(intCol).Visible = True Then
                     If strStage = Trim(CStr(.Grid1(intCol, 5).Value)) Then
@@ -263,7 +263,7 @@ Here:
         End If
 
         ' The code above handles the min/max of the form, so store in the real variable.
-        ScreenHelpers.Layout.PressureUnit = ucMaxPsRange.DisplayUnit
+        ScreenHelpers.Layout.m_PressureUOMs = ucMaxPsRange.DisplayUnit
         ScreenHelpers.IsDirty = True
 
     End Sub

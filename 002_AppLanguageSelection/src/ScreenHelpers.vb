@@ -123,6 +123,7 @@ Module ScreenHelpers
         Public Footer As String
         Public Caption As String
         Public Note As String
+        Public m_PressureUOMs, m_TemperatureUOMs, m_FuelRateUOMs, m_FlowRateUOMs, m_LoadUOM, m_AbsPressureUOMs As String
     End Structure
 
     Public Structure LabelPair

@@ -137,9 +137,9 @@ Public Class MainForm
 
         Using writer As New IO.StreamWriter(ScreenHelpers.CurrentFilePath)
             With ScreenHelpers.Layout
-                writer.WriteLine("AtmPressure" & vbTab & .MarginLeft & vbTab & .Note)
-                writer.WriteLine("BasePressure" & vbTab & .MarginRight & vbTab & .Note)
-                writer.WriteLine("BaseTemperature" & vbTab & .MarginTop & vbTab & .Subtitle)
+                writer.WriteLine("AtmPressure" & vbTab & ScreenHelpers.Converter.Convert(.MarginLeft, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .Note) & vbTab & .Note)
+                writer.WriteLine("BasePressure" & vbTab & ScreenHelpers.Converter.Convert(.MarginRight, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .Note) & vbTab & .Note)
+                writer.WriteLine("BaseTemperature" & vbTab & ScreenHelpers.Converter.Convert(.MarginTop, UnitConversion.UnitTypeEnum.TypeTemperature, "° F", .Subtitle) & vbTab & .Subtitle)
                 writer.WriteLine("Units" & vbTab & .m_PressureUOMs & vbTab & .m_TemperatureUOMs & vbTab & .m_FuelRateUOMs & vbTab & .m_FlowRateUOMs & vbTab & .m_LoadUOM & vbTab & .m_AbsPressureUOMs)
                 For n = 1 To ScreenHelpers.MaxChannels
                     writer.WriteLine("Unit" & n & vbTab & .Labels(n).Value & vbTab & .Labels(n).Key)

@@ -104,7 +104,10 @@ Public Class UnitsTests
             End Sub)
             Assert.Equal("kPaA", ScreenHelpers.Layout.Note)
             Dim lines = File.ReadAllLines(saved)
-            Assert.Equal("AtmPressure" & vbTab & 14.2! & vbTab & "kPaA", lines(0))
+            ' The stored 14.2 psiA is written in the unit beside it.
+            Dim atm = lines(0).Split(vbTab(0))
+            Assert.Equal({"AtmPressure", "kPaA"}, {atm(0), atm(2)})
+            Assert.Equal(97.906, CDbl(atm(1)), 3)
             Assert.Equal("Unit5" & vbTab & "Alpha" & vbTab & unit, lines(8))
         End Sub)
     End Sub

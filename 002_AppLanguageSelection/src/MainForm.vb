@@ -73,7 +73,6 @@ Public Class MainForm
         Dim n As Integer, stage As Integer
         Dim flow As Single
         Dim sums(5) As Single
-        Dim pressureUnit As String = ScreenHelpers.Layout.m_PressureUOMs
 
         For n = 1 To ScreenHelpers.MaxChannels
             If Grid1.Columns(n).Visible Then

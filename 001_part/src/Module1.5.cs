@@ -851,6 +851,6 @@ internal partial class Module1
 		// Goff-Gratch style water vapour pressure: 0.43429448190325176 is log10(e), so Math.Log
 		// times it gives log10; the sum is log10 of pressure in hPa (1013.246 hPa at the boiling
 		// point), and 0.014503774389728311 converts hPa to psi.
-		return Math.Pow(10.0, Math.Log(boilingRatio) * 5.02808 * 0.43429448190325176 - ratioOffset * 7.90298 - Math.Pow(10.0, (1.0 - temperatureK * 0.0026798156286847465) * 11.344 - 1.0) * 1.3816E-07 + (Math.Pow(10.0, ratioOffset * -3.49149) - 1.0) * 0.0081328 + Math.Log(1013.246) * 0.43429448190325176) * 0.014503774389728311;
+		return Math.Pow(10.0, Math.Log(boilingRatio) * 5.02808 * 0.43429448190325176 - ratioOffset * 7.90298 - (Math.Pow(10.0, (1.0 - temperatureK * 0.0026798156286847465) * 11.344) - 1.0) * 1.3816E-07 + (Math.Pow(10.0, ratioOffset * -3.49149) - 1.0) * 0.0081328 + Math.Log(1013.246) * 0.43429448190325176) * 0.014503774389728311;
 	}
 }

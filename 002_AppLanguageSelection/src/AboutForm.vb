@@ -16,7 +16,7 @@ Public Class AboutForm
 
     End Sub
 
-    Private Sub lblCopyright_MouseClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseClick, PictureBox1.MouseClick, lblPublishDate.MouseClick, lblVersion.MouseClick, lblCopyright.MouseClick
+    Private Sub lblCopyright_MouseClick(sender As Object, e As MouseEventArgs) Handles MyBase.MouseClick, PictureBox1.MouseClick, lblPublishDate.MouseClick, lblVersion.MouseClick, lblCopyright.MouseClick, lblKernelVers.MouseClick
         Me.Close()
     End Sub
 

@@ -85,7 +85,7 @@ Public Class DefineUnitsForm
         ' Dropped .rvf files go into blank rows in drop order. Other files are skipped, and files
         ' left over when no blank row remains are ignored.
         For z = allFiles.GetLowerBound(0) To allFiles.GetUpperBound(0)
-            If System.IO.Path.GetExtension(allFiles(z)) = ".rvf" Then
+            If LCase(System.IO.Path.GetExtension(allFiles(z))) = ".rvf" Then
                 For x = y To Grid1.RowCount - 1
                     'Make sure it is blank
                     If Grid1.Item(3, x).Value = "" Or Grid1.Item(3, x).Value = Nothing Then
@@ -170,8 +170,9 @@ Public Class DefineUnitsForm
                 rCells = 0 'The element of the rowcells array
                 ' Only tabs split the text, so a line break stays inside one field and is handled
                 ' below. For "A<tab>B<CRLF>C<tab>D" pasted at row 0, column 1: row 0 gets A and B,
-                ' and row 1 gets C in column 1 and D in column 2.
-                Dim rowsplit() As String = Split(Clipboard.GetText, vbTab, , CompareMethod.Binary)
+                ' and row 1 gets C in column 1 and D in column 2. Line breaks that end the text
+                ' start no row.
+                Dim rowsplit() As String = Split(Clipboard.GetText.TrimEnd(vbCrLf.ToCharArray), vbTab, , CompareMethod.Binary)
                 'Try the number of selected rows - may have to expand
                 For x = Grid1.CurrentRow.Index To Grid1.RowCount - 1
 

@@ -27,19 +27,18 @@ Public Class EmbeddedAssemblyLoader
                     Throw New Exception(resourceName & " is not found in Embedded Resources.")
                 End If
 
-                data = New Byte(stream.Length) {}
+                data = New Byte(CInt(stream.Length) - 1) {}
                 stream.Read(data, 0, Convert.ToInt32(stream.Length))
 
                 'try to load the assembly
                 Try
-                    ' Any failure here, including a duplicate key from Add, falls through to the
-                    ' temp-file path below.
+                    ' Any failure here falls through to the temp-file path below. An assembly loaded
+                    ' before keeps its entry.
                     asm = Assembly.Load(data)
-                    loadedAssemblies.Add(asm.FullName, asm) 'add loaded assembly to list
+                    If Not loadedAssemblies.ContainsKey(asm.FullName) Then loadedAssemblies.Add(asm.FullName, asm) 'add loaded assembly to list
                     Return 'if success simply return
                 Catch
                     'if not then will throw an exception
-                    'and if this assembly has already been added then add fuction will also throw an exception
                 End Try
             End Using
 
@@ -91,7 +90,7 @@ Public Class EmbeddedAssemblyLoader
             ' LoadFile binds the assembly to this exact temp path rather than to the in-memory
             ' bytes.
             asm = Assembly.LoadFile(tempFileName)
-            loadedAssemblies.Add(asm.FullName, asm) 'add loaded assembly to list
+            If Not loadedAssemblies.ContainsKey(asm.FullName) Then loadedAssemblies.Add(asm.FullName, asm) 'add loaded assembly to list
         End Sub
 
         ''' <summary>

@@ -109,7 +109,7 @@ Public Class FlowAdjustForm
         frmMain = Nothing
         ' The bisection has narrowed the low and high bounds, so the fallback scan starts again
         ' from the range the user entered.
-        ScanForFlow(sngDesiredFlow, sngOrigMinPs, sngOrigMaxPs, intInlet, intOutletRow - 1)
+        ScanForFlow(sngDesiredFlow, sngOrigMinPs, sngOrigMaxPs, intInlet, intOutletRow)
 
         My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.Default
 

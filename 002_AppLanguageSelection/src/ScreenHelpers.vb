@@ -67,7 +67,7 @@ Module ScreenHelpers
         If Len(path) <= maxLength Then
             Return path
         Else
-            Dim shortened As String = ""
+            Dim shortened As String = path
             Dim parts() As String = Split(path, "\")
             For index As Integer = 1 To UBound(parts) - 1
                 parts(index) = "..."

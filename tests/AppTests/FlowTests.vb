@@ -63,7 +63,7 @@ Public Class FlowTests
             main.ucInlet0.ReturnValue = 100
             main.CalcCase()
             Dim shown As New List(Of String)
-            For Each desired In {0.0!, 30.0!}
+            For Each desired In {0.0!, 1.0!}
                 Ui.Drive(Sub() main.mnuFlowAdjust.PerformClick(), Sub(f)
                     Dim form = DirectCast(f, FlowAdjustForm)
                     form.ucDesiredFlow.ReturnValue = desired
@@ -71,6 +71,8 @@ Public Class FlowTests
                     form.cmdCancel.PerformClick()
                 End Sub, Sub(box) shown.Add(Ui.MessageText(box)))
                 If desired = 0 Then Assert.Equal({100.0!, "12.600"}, {main.ucInlet0.ReturnValue, main.Grid2(1, 1).Value})
+                ' Every flow of outlet 1 lies above 1, so the scan ends at the lowest inlet pressure.
+                If desired = 1 Then Assert.Equal(50.0!, main.ucInlet0.ReturnValue)
             Next
             Assert.Equal({"sBadDesiredFlow", "sNoSolution"}.Select(Function(s) ScreenHelpers.Translations.GetString(s)), shown)
         End Sub)

@@ -12,7 +12,11 @@ Public Class HelperTests
         File.Delete(temp)
         Assert.Null(EmbeddedAssemblyLoader.GetLoadedAssembly(name))
         EmbeddedAssemblyLoader.LoadEmbeddedAssembly("eRCM_Kernel.dll", "AppTests_kernel.dll")
-        Assert.Equal("eRCM_Kernel", EmbeddedAssemblyLoader.GetLoadedAssembly(name).GetName().Name)
+        Dim first = EmbeddedAssemblyLoader.GetLoadedAssembly(name)
+        Assert.Equal("eRCM_Kernel", first.GetName().Name)
+        ' A second load keeps the assembly already loaded.
+        EmbeddedAssemblyLoader.LoadEmbeddedAssembly("eRCM_Kernel.dll", "AppTests_kernel.dll")
+        Assert.Same(first, EmbeddedAssemblyLoader.GetLoadedAssembly(name))
         Assert.False(File.Exists(temp))
         Assert.Null(EmbeddedAssemblyLoader.GetLoadedAssembly("eRCM_Kernel"))
     End Sub
@@ -30,7 +34,7 @@ Public Class HelperTests
         Dim load As Action = Sub() Assert.ThrowsAny(Of BadImageFormatException)(Sub() EmbeddedAssemblyLoader.LoadEmbeddedAssembly(resource, "AppTests_loader.dll"))
         File.Delete(temp)
         load()
-        Assert.Equal(data, File.ReadAllBytes(temp).Take(data.Length))
+        Assert.Equal(data, File.ReadAllBytes(temp))
         Dim written = File.ReadAllBytes(temp)
         Dim old As New Date(2001, 1, 1)
         File.SetLastWriteTime(temp, old)

@@ -79,6 +79,11 @@ Public Class UnitsTests
                 Clipboard.SetText("Alpha" & vbTab & "x" & vbTab & unit & vbCrLf & "Beta")
                 Ui.Invoke(form.Grid1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
                 Assert.Equal({"Alpha", unit, "Beta"}, {form.Grid1(1, 4).Value, form.Grid1(3, 4).Value, form.Grid1(1, 5).Value})
+                ' A spreadsheet's copy ends with a line break, which starts no row of its own.
+                form.Grid1.CurrentCell = form.Grid1(1, 6)
+                Clipboard.SetText("Gamma" & vbCrLf)
+                Ui.Invoke(form.Grid1, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
+                Assert.Equal({"Gamma", "Unit #8"}, {form.Grid1(1, 6).Value, form.Grid1(1, 7).Value})
                 form.Grid1.ClearSelection()
                 form.Grid1(0, 5).Selected = True
                 form.Grid1(1, 5).Selected = True

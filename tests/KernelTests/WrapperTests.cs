@@ -90,7 +90,7 @@ public unsafe class WrapperTests : IDisposable
 	public void WaterVaporPressureIsZeroBelowFreezingAndOneAtmosphereAtBoiling()
 	{
 		Assert.Equal(0.0, Module1.GetWaterVaporPressure(W, 31.99));
-		Assert.Equal(0.0885, Module1.GetWaterVaporPressure(W, 32.0), 4);
+		Assert.Equal(0.08852, Module1.GetWaterVaporPressure(W, 32.0), 5);
 		Assert.Equal(14.7, Module1.GetWaterVaporPressure(W, 212.0), 1);
 	}
 

@@ -1,4 +1,4 @@
-' P6 flow adjust, P7 calculate case: units loaded from .rvf files through Layout and the main
+' Flow adjust and the calculated case: units loaded from .rvf files through Layout and the main
 ' window's own load routine.
 Public Class FlowTests
 
@@ -22,7 +22,7 @@ Public Class FlowTests
     End Function
 
     <Fact>
-    Public Sub P7_CalcCaseSumsUnitFlowsPerOutletInFlowUnit()
+    Public Sub CalcCaseSumsUnitFlowsPerOutletInFlowUnit()
         Ui.Run(Sub()
             Dim main = LoadUnits()
             main.ucInlet0.ReturnValue = 100
@@ -37,7 +37,7 @@ Public Class FlowTests
     End Sub
 
     <Fact>
-    Public Sub P6_FlowAdjustLeavesInletAtDesiredFlowInChosenUnit()
+    Public Sub FlowAdjustLeavesInletAtDesiredFlowInChosenUnit()
         Ui.Run(Sub()
             Dim main = LoadUnits()
             Ui.Drive(Sub() main.mnuFlowAdjust.PerformClick(), Sub(f)
@@ -57,7 +57,7 @@ Public Class FlowTests
     End Sub
 
     <Fact>
-    Public Sub P6_FlowAdjustRefusesZeroFlowAndReportsUnreachableFlow()
+    Public Sub FlowAdjustRefusesZeroFlowAndReportsUnreachableFlow()
         Ui.Run(Sub()
             Dim main = LoadUnits()
             main.ucInlet0.ReturnValue = 100

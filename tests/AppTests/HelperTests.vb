@@ -1,4 +1,4 @@
-' P8 embedded assemblies, P9 screen helpers, P10 auto-refresh label.
+' Embedded assemblies, screen helpers and the auto-refresh label.
 Imports System.Reflection
 Imports UnitConversion
 Imports UnitConversion.UnitTypeEnum
@@ -6,7 +6,7 @@ Imports UnitConversion.UnitTypeEnum
 Public Class HelperTests
 
     <Fact>
-    Public Sub P8_LoaderTakesKernelFromTheExeInMemory()
+    Public Sub LoaderTakesKernelFromTheExeInMemory()
         Dim name = GetType(eRCM_Kernel.eRCM_KernelControl).Assembly.FullName
         Dim temp = Path.Combine(Path.GetTempPath(), "AppTests_kernel.dll")
         File.Delete(temp)
@@ -22,7 +22,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub P8_TempFileIsReusedOnSameHashOverwrittenOtherwiseAndMissingResourceThrows()
+    Public Sub TempFileIsReusedOnSameHashOverwrittenOtherwiseAndMissingResourceThrows()
         ' A resource that is not an assembly fails to load from memory and goes through the temp file.
         Const resource As String = "App.LanguageSelection.SetUnitsForm.resources"
         Dim data() As Byte
@@ -50,7 +50,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub P9_ParseScrollNameAndPathHelpers()
+    Public Sub ParseScrollNameAndPathHelpers()
         Assert.Equal({1.5!, 0!, 0!}, {ScreenHelpers.ParseFloatOrZero(1.5!.ToString()), ScreenHelpers.ParseFloatOrZero("abc"), ScreenHelpers.ParseFloatOrZero(Nothing)})
         Using bar As New HScrollBar With {.Maximum = 100, .LargeChange = 10}
             Assert.Equal(91, ScreenHelpers.GetMaxScrollValue(bar))
@@ -74,7 +74,7 @@ Public Class HelperTests
     End Class
 
     <Fact>
-    Public Sub P9_AtmPressureReachesExactTypeInNestedContainersAndDoubleBufferedIsSet()
+    Public Sub AtmPressureReachesExactTypeInNestedContainersAndDoubleBufferedIsSet()
         Using outer As New Panel
             Dim middle As New Panel, box As New GroupBox, derived As New DerivedConvert
             Dim convert = Function(t As UnitTypeEnum) New UnitConvert With {.DisplayUnitType = t}
@@ -95,7 +95,7 @@ Public Class HelperTests
     End Sub
 
     <Fact>
-    Public Sub P10_TextChangedOnlyOnRealChange()
+    Public Sub TextChangedOnlyOnRealChange()
         Using label As New AutoRefreshLabel
             Dim changes As Integer
             AddHandler label.TextChanged, Sub() changes += 1

@@ -1,10 +1,10 @@
-' P1 start, P2 legal notice, P3 about.
+' Start, legal notice and About.
 Imports System.Drawing.Printing
 
 Public Class StartTests
 
     <Fact>
-    Public Sub P1_StartShowsNoticeFirstThenSetsUpLayoutAndChannels()
+    Public Sub StartShowsNoticeFirstThenSetsUpLayoutAndChannels()
         Ui.Run(Sub() Ui.WithLicense("0", Sub()
             ScreenHelpers.Layout = New ScreenHelpers.PrintLayout
             Array.Clear(ScreenHelpers.Channels, 0, ScreenHelpers.Channels.Length)
@@ -26,7 +26,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub P1_NoticeClosedWithoutAcceptEndsStartAndAcceptedStartSkipsIt()
+    Public Sub NoticeClosedWithoutAcceptEndsStartAndAcceptedStartSkipsIt()
         Ui.Run(Sub() Ui.WithLicense("0", Sub()
             Assert.True(Ui.Startup(Sub(f) f.Close()).Cancel)
             Assert.Equal("0", Ui.License())
@@ -35,7 +35,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub P2_AcceptFromMainWindowStoresLicenseAndCloses()
+    Public Sub AcceptFromMainWindowStoresLicenseAndCloses()
         Ui.Run(Sub() Ui.WithLicense("0", Sub()
             Dim main = Ui.Main()
             Ui.Drive(Sub() main.mnuLegalNotice.PerformClick(), Sub(f) DirectCast(f, LegalNoticeForm).cmdAccept.PerformClick())
@@ -44,7 +44,7 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub P2_PrintPagesTheNoticeText()
+    Public Sub PrintPagesTheNoticeText()
         Ui.Run(Sub()
             Using form As New LegalNoticeForm
                 form.Show()
@@ -72,7 +72,7 @@ Public Class StartTests
     End Function
 
     <Fact>
-    Public Sub P3_AboutShowsVersionsAndKeyOrClickCloses()
+    Public Sub AboutShowsVersionsAndKeyOrClickCloses()
         Ui.Run(Sub()
             Dim main = Ui.Main()
             Dim exe = GetType(MainForm).Assembly

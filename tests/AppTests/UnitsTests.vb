@@ -1,8 +1,8 @@
-' P4 set units, P5 define units.
+' Set units and define units.
 Public Class UnitsTests
 
     <Fact>
-    Public Sub P4_SetUnitsProceedStoresUnitsAndMainWindowShowsThem()
+    Public Sub SetUnitsProceedStoresUnitsAndMainWindowShowsThem()
         Ui.Run(Sub()
             Dim main = Ui.Main()
             main.ucInlet0.ReturnValue = 100
@@ -26,7 +26,7 @@ Public Class UnitsTests
     End Sub
 
     <Fact>
-    Public Sub P4_SetUnitsCancelDiscardsChoices()
+    Public Sub SetUnitsCancelDiscardsChoices()
         Ui.Run(Sub()
             Dim main = Ui.Main()
             Ui.Drive(Sub() main.mnuSetUnits.PerformClick(), Sub(f)
@@ -41,7 +41,7 @@ Public Class UnitsTests
     End Sub
 
     <Fact>
-    Public Sub P5_DefineUnitsByDropAndMainWindowShowsThem()
+    Public Sub DefineUnitsByDropAndMainWindowShowsThem()
         Ui.Run(Sub()
             Dim main = Ui.Main()
             Dim a = Ui.TempFile("a.rvf", "Stage=1", "Suction=50,200", "Discharge=600,800", "Flow=4,3", "Flow=16,14")
@@ -67,7 +67,7 @@ Public Class UnitsTests
     End Sub
 
     <Fact>
-    Public Sub P5_PasteSplitsDeleteKeepsNumbersContinueSavesOnlyChanges()
+    Public Sub PasteSplitsDeleteKeepsNumbersContinueSavesOnlyChanges()
         Ui.Run(Sub()
             Dim main = Ui.Main()
             Dim saved = Ui.TempFile("saved.txt")

@@ -1,4 +1,4 @@
-// K2: AGA8 detail compressibility (classZMethods) through cja, ciy, ciz, ciw, cit, ciu and cjd.
+// AGA8 detail compressibility (classZMethods) through cja, ciy, ciz, ciw, cit, ciu and cjd.
 using System;
 using System.Runtime.InteropServices;
 using eRCM_Kernel;

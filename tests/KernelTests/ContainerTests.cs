@@ -1,4 +1,4 @@
-// K7: the kernel's containers (Module1.Containers.cs, Module1.ContainerStorage.cs, Module1.KernelClasses.cs and Module1.Support.cs): growth, allocation,
+// The kernel's containers (Module1.Containers.cs, Module1.ContainerStorage.cs, Module1.KernelClasses.cs and Module1.Support.cs): growth, allocation,
 // moves, range set-up, destruction and the string helpers, on blocks from the kernel's own allocators.
 using System;
 using eRCM_Kernel;

@@ -1,4 +1,4 @@
-// K1: a unit loaded from its .rvf file through eRCM_KernelControl, its ranges and its flow.
+// A unit loaded from its .rvf file through eRCM_KernelControl, its ranges and its flow.
 using System;
 using System.Collections.Generic;
 using System.IO;

@@ -1,4 +1,4 @@
-// Issue 3, K3 K4 K6 K8: Module1's OEM rules, MMSUnit coefficients, rod-load table reset and small
+// Module1's OEM rules, MMSUnit coefficients, rod-load table reset and small
 // maths, called directly on zeroed blocks whose fields sit at the byte offsets the routines read.
 using System;
 using System.Collections.Generic;
@@ -41,7 +41,6 @@ public unsafe class KernelRoutineTests : IDisposable
 
 	static double Chm(double p, double t) { classOEMSpecific o = default; return Module1.chm(&o, p, p, t, t); }
 
-	// K3
 	[Fact]
 	public void OemRulesAverageTheEndsAndPickBands()
 	{
@@ -90,7 +89,6 @@ public unsafe class KernelRoutineTests : IDisposable
 		Assert.Equal(0.96385542, Module1.cho(&o, 10), 8); // 1/1.0375
 	}
 
-	// K4
 	[Fact]
 	public void DWHandGivesAreasDisplacementPerEndAndPistonCurve()
 	{
@@ -205,7 +203,6 @@ public unsafe class KernelRoutineTests : IDisposable
 		Assert.Equal(2.227477, G(58548), 4);
 	}
 
-	// K6
 	[Fact]
 	public void ChlZeroesItsTablesAndNothingElse()
 	{
@@ -221,7 +218,6 @@ public unsafe class KernelRoutineTests : IDisposable
 		}
 	}
 
-	// K8
 	[Fact]
 	public void SmallMaths()
 	{

@@ -1,4 +1,4 @@
-// K5: the stream-calculator wrapper (ProSimLibWrapper, Module1.UnitAndStreamWrapper.cs) over the SFAStreamCalculator stand-in.
+// The stream-calculator wrapper (ProSimLibWrapper, Module1.UnitAndStreamWrapper.cs) over the SFAStreamCalculator stand-in.
 using System;
 using System.Runtime.InteropServices;
 using eRCM_Kernel;

@@ -65,7 +65,7 @@ Partial Class AboutForm
         '
         'PictureBox1
         '
-        Me.PictureBox1.BackgroundImage = Global.App.LanguageSelection.ProjectResources.eRCM_Unit_Staging_Splash_2023
+        Me.PictureBox1.BackgroundImage = Global.App.LanguageSelection.My.Resources.Resources.eRCM_Unit_Staging_Splash_2023
         Me.PictureBox1.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.PictureBox1.Location = New System.Drawing.Point(0, 0)
         Me.PictureBox1.Name = "PictureBox1"

@@ -20,7 +20,7 @@ Namespace My
     <Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
     Private Shared Sub AutoSaveSettings(ByVal sender As Global.System.Object, ByVal e As Global.System.EventArgs)
         If My.Application.SaveMySettingsOnExit Then
-            Global.App.LanguageSelection.SettingsAccessor.Settings.Save()
+            My.Settings.Save()
         End If
     End Sub
 #End If
@@ -43,11 +43,10 @@ Namespace My
             End Get
         End Property
     End Class
-End Namespace
 
 <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute()>  _
-Friend Module SettingsAccessor
+Friend Module MySettingsProperty
     
     <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>  _
     Friend ReadOnly Property Settings() As Global.App.LanguageSelection.My.MySettings
@@ -56,3 +55,4 @@ Friend Module SettingsAccessor
         End Get
     End Property
 End Module
+End Namespace

@@ -3,6 +3,7 @@ Option Explicit On
 
 Imports System
 
+Namespace My.Resources
 
 '''<summary>
 '''  A strongly-typed resource class, for looking up localized strings, etc.
@@ -10,7 +11,7 @@ Imports System
 <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "17.0.0.0"),  _
  Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
  Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-Friend Module ProjectResources
+Friend Module Resources
     
     Private resourceMan As Global.System.Resources.ResourceManager
     
@@ -23,7 +24,7 @@ Friend Module ProjectResources
     Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
         Get
             If Object.ReferenceEquals(resourceMan, Nothing) Then
-                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("eRCM_Unit_Staging.Resources", GetType(ProjectResources).Assembly)
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("eRCM_Unit_Staging.Resources", GetType(Resources).Assembly)
                 resourceMan = temp
             End If
             Return resourceMan
@@ -244,3 +245,4 @@ Friend Module ProjectResources
         End Get
     End Property
 End Module
+End Namespace

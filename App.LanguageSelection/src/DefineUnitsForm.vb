@@ -4,7 +4,7 @@ Imports ACI_Message_Box
 
 Public Class DefineUnitsForm
 
-    Private Sub frmDefineUnits_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub DefineUnitsForm_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
 
         ' Rows must exist before PopFromObject fills them.
         PopGrid()
@@ -12,13 +12,13 @@ Public Class DefineUnitsForm
 
         With ScreenHelpers.Layout
 
-            ucAtmPress.DisplayUnit = .Note
-            ucBasePress.DisplayUnit = .Note
-            ucBaseTemp.DisplayUnit = .Subtitle
+            ucAtmPress.DisplayUnit = .AtmPressureUnit
+            ucBasePress.DisplayUnit = .AtmPressureUnit
+            ucBaseTemp.DisplayUnit = .BaseTemperatureUnit
 
-            ucAtmPress.ReturnValue = .MarginLeft
-            ucBasePress.ReturnValue = .MarginRight
-            ucBaseTemp.ReturnValue = .MarginTop
+            ucAtmPress.ReturnValue = .AtmPressure
+            ucBasePress.ReturnValue = .BasePressure
+            ucBaseTemp.ReturnValue = .BaseTemperature
 
         End With
 
@@ -35,7 +35,7 @@ Public Class DefineUnitsForm
         Dim x As Integer
 
         With Grid1
-            .Rows.Add(30)
+            .Rows.Add(ScreenHelpers.MaxChannels)
             ' Widths are fractions of the grid width. With a 500-pixel grid the first three
             ' columns get 50, 70 and 50 pixels, and the path column fills the rest.
             .Columns(0).Width = CInt(.Width * 0.1)
@@ -67,12 +67,9 @@ Public Class DefineUnitsForm
     End Sub
 
     Private Sub Grid1_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Grid1.DragDrop
-        Dim x As Integer, y As Integer, z As Integer, oAcimb As ACIMsgBox
-
-        oAcimb = New ACIMsgBox
+        Dim x As Integer, y As Integer, z As Integer
 
         Grid1.EndEdit()
-        Grid1.PointToClient(New System.Drawing.Point(e.X, e.Y))
         Dim allFiles() As String = CType(e.Data.GetData(DataFormats.FileDrop), String())
         ' A path cell counts as blank when it holds "" or Nothing.
         For x = 0 To Grid1.RowCount - 1
@@ -148,8 +145,6 @@ Public Class DefineUnitsForm
     Private Sub Grid1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Grid1.KeyDown
 
         Dim x As Integer, y As Integer, rCells As Integer
-        Dim oAcimb As ACIMsgBox
-        oAcimb = New ACIMsgBox
 
         If e.KeyCode = Keys.Back Or e.KeyCode = Keys.Delete Then
             For x = 0 To Grid1.RowCount - 1
@@ -219,7 +214,7 @@ Public Class DefineUnitsForm
 
     ''' <summary>
     ''' Both pressure controls always share one unit, which is why only the ucAtmPress unit is saved
-    ''' into Note.
+    ''' into AtmPressureUnit.
     ''' </summary>
     Private Sub ucGlobal_UnitsChanged(ByVal sender As Object)
 
@@ -239,12 +234,12 @@ Public Class DefineUnitsForm
         PopToObject()
 
         With ScreenHelpers.Layout
-            .MarginLeft = ucAtmPress.ReturnValue
-            .MarginRight = ucBasePress.ReturnValue
-            .MarginTop = ucBaseTemp.ReturnValue
+            .AtmPressure = ucAtmPress.ReturnValue
+            .BasePressure = ucBasePress.ReturnValue
+            .BaseTemperature = ucBaseTemp.ReturnValue
 
-            .Subtitle = ucBaseTemp.DisplayUnit
-            .Note = ucAtmPress.DisplayUnit
+            .BaseTemperatureUnit = ucBaseTemp.DisplayUnit
+            .AtmPressureUnit = ucAtmPress.DisplayUnit
         End With
 
         If ScreenHelpers.IsDirty = True Then

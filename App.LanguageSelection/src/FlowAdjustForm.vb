@@ -123,8 +123,8 @@ Public Class FlowAdjustForm
     Private Sub ScanForFlow(ByVal sngDesiredFlow As Single, ByVal sngMinRange As Single, ByVal sngMaxRange As Single, ByVal intInlet As Integer, ByVal intOutletRow As Integer)
 
         ' Dimension the local vars
-        Dim sngLowDelta As Single
-        Dim sngHighDelta As Single
+        Dim sngFlowAbove As Single
+        Dim sngFlowBelow As Single
         Dim intPass As Integer
         Dim sngPs As Single
         Dim sngFlow As Single
@@ -133,8 +133,8 @@ Public Class FlowAdjustForm
         Dim objMsgBox As New ACI_Message_Box.ACIMsgBox
 
 
-        sngLowDelta = 99999                               ' Low Delta (used for + and - to find the bounds)
-        sngHighDelta = 0                                   ' High Delta (used for + and - to find the bounds)
+        sngFlowAbove = 99999                               ' Lowest flow found above the desired flow
+        sngFlowBelow = 0                                   ' Highest flow found below the desired flow
 
         My.Forms.MainForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
         For intPass = 1 To 2
@@ -163,21 +163,21 @@ Public Class FlowAdjustForm
                     sngFlow = CSng(ScreenHelpers.Converter.Convert(ScreenHelpers.ParseFloatOrZero(CStr(.Grid2(1, intOutletRow).Value)), UnitConversion.UnitTypeEnum.TypeFlowRate, ScreenHelpers.Layout.m_FlowRateUOMs, "MMscfd"))
                 End With
 
-                If sngFlow > sngDesiredFlow And sngFlow < sngLowDelta Then
-                    sngLowDelta = sngFlow
+                If sngFlow > sngDesiredFlow And sngFlow < sngFlowAbove Then
+                    sngFlowAbove = sngFlow
                     sngMaxRange = sngPs
-                ElseIf sngFlow < sngDesiredFlow And sngFlow > sngHighDelta Then
-                    sngHighDelta = sngFlow
+                ElseIf sngFlow < sngDesiredFlow And sngFlow > sngFlowBelow Then
+                    sngFlowBelow = sngFlow
                     sngMinRange = sngPs
                 ElseIf sngFlow = sngDesiredFlow Then
                     ' Only an exact flow match skips the no-solution message.
-                    GoTo Here
+                    GoTo FlowMatched
                 End If
             Next
         Next
 
         objMsgBox.Display(ScreenHelpers.Translations.GetString("sNoSolution"), MsgBoxStyle.OkOnly, ScreenHelpers.Translations.GetString("sMsgBoxTitle"), "", ScreenHelpers.Translations.GetString("sOk"), "", Nothing, Nothing)
-Here:
+FlowMatched:
     End Sub
 
     Private Sub ucDesiredFlow_UnitsChanged(ByVal sender As System.Object)
@@ -186,7 +186,7 @@ Here:
     End Sub
 
     Private Sub FlowAdjustForm_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.MarginLeft)
+        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.AtmPressure)
         ComboBox1.SelectedIndex = 0
         ComboBox2.SelectedIndex = 0
 
@@ -236,8 +236,8 @@ Here:
             For intCol = 1 To (.Grid1.ColumnCount - 1)
                 If .Grid1.Columns(intCol).Visible = True Then
                     If strStage = Trim(CStr(.Grid1(intCol, 5).Value)) Then
-                        sngMin = CSng(Math.Max(sngMin, ScreenHelpers.Channels(intCol).RangeInfo(1, 1)))
-                        sngMax = CSng(Math.Min(sngMax, ScreenHelpers.Channels(intCol).RangeInfo(1, 2)))
+                        sngMin = Math.Max(sngMin, ScreenHelpers.Channels(intCol).RangeInfo(1, 1))
+                        sngMax = Math.Min(sngMax, ScreenHelpers.Channels(intCol).RangeInfo(1, 2))
                     End If
                 End If
             Next

@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 
 Public Class LegalNoticeForm
     Dim strPrintText As String
-    Private Sub frmLegal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub LegalNoticeForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         txtLegal.SelectionStart = 0
         txtLegal.SelectionLength = 0
         txtLegal.Select()
@@ -37,8 +37,7 @@ Public Class LegalNoticeForm
         e.Graphics.DrawString(strPrintText, Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
         ' Drop the characters already drawn. The count matches this page because MeasureString
         ' uses the same font, bounds and format as DrawString.
-        strPrintText =
-            strPrintText.Substring(intCharsFitted)
+        strPrintText = strPrintText.Substring(intCharsFitted)
         e.HasMorePages = strPrintText.Length > 0
     End Sub
 

@@ -115,7 +115,7 @@ Public Class MainForm
         For Each control In Outlets()
             control.DisplayUnit = ScreenHelpers.Layout.m_PressureUOMs
         Next
-        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.MarginLeft)
+        ScreenHelpers.SetAtmPressureRecursive(Me, ScreenHelpers.Layout.AtmPressure)
         Grid2(1, 0).Value = ScreenHelpers.Layout.m_FlowRateUOMs
         CalcCase()
     End Sub
@@ -136,9 +136,9 @@ Public Class MainForm
 
         Using writer As New IO.StreamWriter(ScreenHelpers.CurrentFilePath)
             With ScreenHelpers.Layout
-                writer.WriteLine("AtmPressure" & vbTab & ScreenHelpers.Converter.Convert(.MarginLeft, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .Note) & vbTab & .Note)
-                writer.WriteLine("BasePressure" & vbTab & ScreenHelpers.Converter.Convert(.MarginRight, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .Note) & vbTab & .Note)
-                writer.WriteLine("BaseTemperature" & vbTab & ScreenHelpers.Converter.Convert(.MarginTop, UnitConversion.UnitTypeEnum.TypeTemperature, "° F", .Subtitle) & vbTab & .Subtitle)
+                writer.WriteLine("AtmPressure" & vbTab & ScreenHelpers.Converter.Convert(.AtmPressure, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .AtmPressureUnit) & vbTab & .AtmPressureUnit)
+                writer.WriteLine("BasePressure" & vbTab & ScreenHelpers.Converter.Convert(.BasePressure, UnitConversion.UnitTypeEnum.TypeAbsPressure, "psiA", .AtmPressureUnit) & vbTab & .AtmPressureUnit)
+                writer.WriteLine("BaseTemperature" & vbTab & ScreenHelpers.Converter.Convert(.BaseTemperature, UnitConversion.UnitTypeEnum.TypeTemperature, "° F", .BaseTemperatureUnit) & vbTab & .BaseTemperatureUnit)
                 writer.WriteLine("Units" & vbTab & .m_PressureUOMs & vbTab & .m_TemperatureUOMs & vbTab & .m_FuelRateUOMs & vbTab & .m_FlowRateUOMs & vbTab & .m_LoadUOM & vbTab & .m_AbsPressureUOMs)
                 For n = 1 To ScreenHelpers.MaxChannels
                     writer.WriteLine("Unit" & n & vbTab & .Labels(n).Value & vbTab & .Labels(n).Key)

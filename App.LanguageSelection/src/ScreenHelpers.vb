@@ -13,7 +13,7 @@ Module ScreenHelpers
     ''' <summary>
     ''' Bounds are 0 to 30, which is 31 slots.
     ''' </summary>
-    Public Channels(30) As eRCM_Kernel.eRCM_KernelControl
+    Public Channels(MaxChannels) As eRCM_Kernel.eRCM_KernelControl
     Public SelectedIndex, RetryCount As Integer
     Public Translations As System.Resources.ResourceManager = New  _
         System.Resources.ResourceManager("eRCM_Unit_Staging.Translate", System.Reflection.Assembly.GetExecutingAssembly())
@@ -26,8 +26,7 @@ Module ScreenHelpers
     Sub SetDoubleBuffered(ByVal grid As DataGridView, ByVal enabled As Boolean)
         ' DoubleBuffered is protected on Control, so it can only be set through reflection with
         ' NonPublic binding.
-        grid.GetType _
-        ().GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).SetValue(grid, enabled, Nothing)
+        grid.GetType().GetProperty("DoubleBuffered", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic).SetValue(grid, enabled, Nothing)
     End Sub
 
     Public Function ParseFloatOrZero(ByVal text As String) As Single
@@ -96,8 +95,7 @@ Module ScreenHelpers
 
         For i = 0 To container.Controls.Count - 1
             ' Exact type comparison, so subclasses of UnitConvert do not match.
-            If container.Controls(i).GetType = GetType(UnitConversion.UnitConvert) _
-            Then
+            If container.Controls(i).GetType = GetType(UnitConversion.UnitConvert) Then
                 unitControl = DirectCast(container.Controls(i), UnitConversion.UnitConvert)
 
                 If unitControl.DisplayUnitType = TypePressure Or unitControl.DisplayUnitType = TypeFlowRate Then
@@ -113,16 +111,16 @@ Module ScreenHelpers
 
 #Region "Auto_Generated"
     Public Structure PrintLayout
-        Public MarginLeft As Single
-        Public MarginRight As Single
-        Public MarginTop As Single
+        Public AtmPressure As Single
+        Public BasePressure As Single
+        Public BaseTemperature As Single
         Public Labels() As LabelPair
         Public Title As String
-        Public Subtitle As String
+        Public BaseTemperatureUnit As String
         Public Header As String
         Public Footer As String
         Public Caption As String
-        Public Note As String
+        Public AtmPressureUnit As String
         Public m_PressureUOMs, m_TemperatureUOMs, m_FuelRateUOMs, m_FlowRateUOMs, m_LoadUOM, m_AbsPressureUOMs As String
     End Structure
 

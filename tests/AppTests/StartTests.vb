@@ -16,7 +16,7 @@ Public Class StartTests
             With ScreenHelpers.Layout
                 Assert.Equal(31, .Labels.Length)
                 Assert.Equal({"psiG", "psiA", "° F", "MMscfd", "scf/hr", "HP"}, {.m_PressureUOMs, .m_AbsPressureUOMs, .m_TemperatureUOMs, .m_FlowRateUOMs, .m_FuelRateUOMs, .m_LoadUOM})
-                Assert.Equal({14.696!, 14.696!, 60.0!}, {.MarginLeft, .MarginRight, .MarginTop})
+                Assert.Equal({14.696!, 14.696!, 60.0!}, {.AtmPressure, .BasePressure, .BaseTemperature})
             End With
             Assert.Equal(31, ScreenHelpers.Channels.Length)
             Assert.All(ScreenHelpers.Channels, Sub(c) Assert.NotNull(c))

@@ -96,7 +96,7 @@ Public Class UnitsTests
             End Sub)
             With ScreenHelpers.Layout
                 Assert.Equal({"Alpha", unit, "Unit #6"}, {.Labels(5).Value, .Labels(5).Key, .Labels(6).Value})
-                Assert.Equal({14.2!, 14.4!, 59.0!}, {.MarginLeft, .MarginRight, .MarginTop})
+                Assert.Equal({14.2!, 14.4!, 59.0!}, {.AtmPressure, .BasePressure, .BaseTemperature})
             End With
             Assert.True(main.Grid1.Columns(5).Visible)
             Assert.False(File.Exists(saved))
@@ -107,7 +107,7 @@ Public Class UnitsTests
                 Assert.Equal("kPaA", form.ucBasePress.DisplayUnit)
                 form.cmdContinue.PerformClick()
             End Sub)
-            Assert.Equal("kPaA", ScreenHelpers.Layout.Note)
+            Assert.Equal("kPaA", ScreenHelpers.Layout.AtmPressureUnit)
             Dim lines = File.ReadAllLines(saved)
             ' The stored 14.2 psiA is written in the unit beside it.
             Dim atm = lines(0).Split(vbTab(0))

@@ -44,13 +44,13 @@ Namespace My
                 .m_FlowRateUOMs = "MMscfd"
                 .m_FuelRateUOMs = "scf/hr"
                 .m_LoadUOM = "HP"
-                ' Atmospheric and base pressure (psiA, unit in Note) and base temperature (° F, unit
-                ' in Subtitle), as DefineUnitsForm reads them.
-                .MarginLeft = 14.696
-                .MarginRight = 14.696
-                .MarginTop = 60
-                .Note = "psiA"
-                .Subtitle = "° F"
+                ' Atmospheric and base pressure in psiA and base temperature in ° F, as DefineUnitsForm
+                ' reads them.
+                .AtmPressure = 14.696
+                .BasePressure = 14.696
+                .BaseTemperature = 60
+                .AtmPressureUnit = "psiA"
+                .BaseTemperatureUnit = "° F"
             End With
 
             For n = 0 To ScreenHelpers.MaxChannels

@@ -1096,7 +1096,7 @@ internal partial class Module1
 	/// checked.
 	/// </summary>
 	[return: MarshalAs(UnmanagedType.U1)]
-	internal static unsafe bool cgf(classMethodologies* Self, double alpha, double z1, double z2, double* t)
+	internal static unsafe bool FractionBetween(classMethodologies* Self, double alpha, double z1, double z2, double* t)
 	{
 		// With equal bounds the division below would be by zero, so a zero-width span is handled
 		// here. Only an exact match counts as inside, and it gives t 0.
@@ -1137,7 +1137,7 @@ internal partial class Module1
 	/// Stores the component pointers without copying or owning them. They have to stay valid as
 	/// long as _This is used.
 	/// </summary>
-	internal static unsafe void cgz(classMethodologies* _This, classMain* TheClassMainObj, classKernel* TheClassKernelObj, classNetRodLoads* TheClassNetRodLoadsObj, classOEMSpecific* TheClassOEMSpecific, classGenericFunctions* TheClassGenericFunctions, classZMethods* TheclassZMethodsObj)
+	internal static unsafe void ConstructMethodologies(classMethodologies* _This, classMain* TheClassMainObj, classKernel* TheClassKernelObj, classNetRodLoads* TheClassNetRodLoadsObj, classOEMSpecific* TheClassOEMSpecific, classGenericFunctions* TheClassGenericFunctions, classZMethods* TheclassZMethodsObj)
 	{
 		_This->TheClassMainObj = TheClassMainObj;
 		_This->TheClassKernelObj = TheClassKernelObj;
@@ -1155,7 +1155,7 @@ internal partial class Module1
 	/// <summary>
 	/// Stores the shared component pointers; they are borrowed, not owned.
 	/// </summary>
-	internal static unsafe void chk(classNetRodLoads* _This, classMain* TheClassMainObj, classGenericFunctions* TheClassGenericFunctions, classKernel* TheClassKernelObj)
+	internal static unsafe void ConstructNetRodLoads(classNetRodLoads* _This, classMain* TheClassMainObj, classGenericFunctions* TheClassGenericFunctions, classKernel* TheClassKernelObj)
 	{
 		_This->TheClassMainObj = TheClassMainObj;
 		_This->TheClassGenericFunctions = TheClassGenericFunctions;

@@ -7,7 +7,7 @@ unsafe internal partial class Module1
     /// Zeros the rod-load result tables. These are 361 steps of doubles in columns strided by 2888
     /// bytes (361*8), plus per-row tables of 11 rows and small 4- and 7-element blocks.
     /// </summary>
-    internal static void chl(classNetRodLoads* a)
+    internal static void ClearRodLoadTables(classNetRodLoads* a)
     {
         byte* p = (byte*)a;
         *(double*)(p + 17328) = 0.0;
@@ -113,7 +113,7 @@ unsafe internal partial class Module1
     /// returns 0 whenever the average pressure is below 15, unless the average temperature is at
     /// least 440.
     /// </summary>
-    internal static double chm(classOEMSpecific* a, double InletPress, double OutletPress, double InletTemp, double OutletTemp)
+    internal static double HeatCapacityRatio(classOEMSpecific* a, double InletPress, double OutletPress, double InletTemp, double OutletTemp)
     {
         double result;
         double lowTempRatio;
@@ -215,7 +215,7 @@ unsafe internal partial class Module1
     /// Picks one of eight values by average-pressure band, using lower bounds of 15, 30, 100, 200,
     /// 300, 500, 800 and 1000. Below 15 it returns 0.
     /// </summary>
-    internal static double chn(classOEMSpecific* a, double AvgPressure, double A1, double a2, double a3, double A4, double A5,
+    internal static double ValueForPressureBand(classOEMSpecific* a, double AvgPressure, double A1, double a2, double a3, double A4, double A5,
         double A6, double A7, double A8)
     {
         if (AvgPressure >= 1000.0)
@@ -241,7 +241,7 @@ unsafe internal partial class Module1
     /// Clearance factor 1/(1 + 0.375/D). For D = 12 this gives 1/1.03125 ≈ 0.9697. Every diameter
     /// below 10 uses a fixed 0.96385542.
     /// </summary>
-    internal static double cho(classOEMSpecific* a, double CylDiam)
+    internal static double ClearanceFactor(classOEMSpecific* a, double CylDiam)
     {
         if (CylDiam < 10.0)
             return 0.96385542;
@@ -251,7 +251,7 @@ unsafe internal partial class Module1
     /// <summary>
     /// Stores the main object pointer as a 32-bit word, so this layout assumes 32-bit pointers.
     /// </summary>
-    internal static void chs(classOEMSpecific* a, classMain* TheClassMainObj)
+    internal static void ConstructOEMSpecific(classOEMSpecific* a, classMain* TheClassMainObj)
     {
         *(int*)a = (int)TheClassMainObj;
     }
@@ -261,7 +261,7 @@ unsafe internal partial class Module1
         return _Where;
     }
 
-    internal static void cik(classStonerExports* a, classMain* TheClassMainObj, classKernel* TheClassKernelObj)
+    internal static void ConstructStonerExports(classStonerExports* a, classMain* TheClassMainObj, classKernel* TheClassKernelObj)
     {
         *(int*)a = (int)TheClassMainObj;
         *((int*)a + 1) = (int)TheClassKernelObj;
@@ -276,7 +276,7 @@ unsafe internal partial class Module1
     /// One iteration of a third-order step toward the cube root of R. For a = 2 and R = 8, it
     /// returns (8+16)*2/(16+8) = 2, which is a fixed point.
     /// </summary>
-    internal static float cin(float a, float R)
+    internal static float CubeRootStep(float a, float R)
     {
         float cube;
 
@@ -288,12 +288,12 @@ unsafe internal partial class Module1
     /// Pressure from the equation of state, computed as R*Z*rho*T using the per-mix gas constant at
     /// offset 25888.
     /// </summary>
-    internal static double cit(classZMethods* a, double d, double t)
+    internal static double PressureFromDensity(classZMethods* a, double d, double t)
     {
         double result;
         double z;
 
-        z = ciu(a, d, t) * d;
+        z = CompressibilityFactor(a, d, t) * d;
         int mix = *(int*)((byte*)a + 21456);
         result = *(double*)((byte*)a + 25888 + mix * 8) * z * t;
         return result;
@@ -301,14 +301,14 @@ unsafe internal partial class Module1
 
     /// <summary>
     /// Compressibility factor Z at reduced density d and temperature t for the selected mix. It
-    /// always writes t into the per-mix cached temperature slot, but calls ciz only when t differs
+    /// always writes t into the per-mix cached temperature slot, but calls ComputeMixTerms only when t differs
     /// from that cached value, so temperature-dependent terms are reused across density iterations.
     /// </summary>
-    internal static double ciu(classZMethods* a, double d, double t)
+    internal static double CompressibilityFactor(classZMethods* a, double d, double t)
     {
         int i = *(int*)((byte*)a + 21456);
         if (t != *(double*)((byte*)a + 25832 + i * 8))
-            ciz(a, t, i);
+            ComputeMixTerms(a, t, i);
         *(double*)((byte*)a + 25832 + *(int*)((byte*)a + 21456) * 8) = t;
         int mix = *(int*)((byte*)a + 21456);
 
@@ -365,7 +365,7 @@ unsafe internal partial class Module1
     /// Virial coefficient of the mix as a sum of inverse half- and whole-integer powers of t. t
     /// must be positive, because sqrt and the divisions have no guard.
     /// </summary>
-    internal static void civ(classZMethods* a, double t, double* BMix)
+    internal static void SecondVirialCoefficient(classZMethods* a, double t, double* BMix)
     {
         double sqrtT = Math.Sqrt(t);
         double t2 = t * t;
@@ -392,7 +392,7 @@ unsafe internal partial class Module1
     /// RhoH/PRhoH holding the bracket. Code 1 means pressure stopped rising, code 2 that the
     /// density cap was hit, and code 3 that 200 steps ran out.
     /// </summary>
-    internal static void ciw(classZMethods* a, int* Code, double t, double P, double* Rho, double* RhoL, double* RhoH, double* PRhoL,
+    internal static void BracketDensity(classZMethods* a, int* Code, double t, double P, double* Rho, double* RhoL, double* RhoH, double* PRhoL,
         double* PRhoH, int* LiquidFormFlag)
     {
         *Code = 0;
@@ -429,7 +429,7 @@ unsafe internal partial class Module1
             }
             else
             {
-                double z = ciu(a, rho, t) * rho;
+                double z = CompressibilityFactor(a, rho, t) * rho;
                 double pressure = *(double*)((byte*)a + 25888 + *(int*)((byte*)a + 21456) * 8) * z * t;
                 if (pressure > P)
                 {
@@ -466,7 +466,7 @@ unsafe internal partial class Module1
     /// Loads per-mix constants and copies per-component and per-pair properties for components
     /// CID[1..NCC]. Index 0 is unused, and slots are 1-based in strides of 22.
     /// </summary>
-    internal static void ciy(classZMethods* a, int NCC, int* CID)
+    internal static void LoadMixComponents(classZMethods* a, int NCC, int* CID)
     {
         byte* p = (byte*)a;
         int mix = *(int*)(p + 21456);
@@ -534,7 +534,7 @@ unsafe internal partial class Module1
     /// Clamps *n to 0..20 in place before reading the table, so the caller sees the index actually
     /// used.
     /// </summary>
-    internal static double cjd(classZMethods* a, int* n)
+    internal static double ComponentMolarMass(classZMethods* a, int* n)
     {
         double result;
         int requested;
@@ -548,12 +548,12 @@ unsafe internal partial class Module1
         {
             *n = 20;
         }
-        cja(a);
+        LoadComponentTables(a);
         result = *(double*)((byte*)a + 5624 + *n * 8);
         return result;
     }
 
-    internal static float cjf(classZMethods* a, float Q11, float Q21, float Q12, float Q22, float m1, float m2, float m3, float m4)
+    internal static float BilinearInterpolate(classZMethods* a, float Q11, float Q21, float Q12, float Q22, float m1, float m2, float m3, float m4)
     {
 
         return (Q11 * m1 + Q21 * m2) * m3 + (Q12 * m1 + Q22 * m2) * m4;
@@ -578,7 +578,7 @@ unsafe internal partial class Module1
         return a;
     }
 
-    internal static void cjp(classZMethods* a, classMain* TheClassMainObj, classGenericFunctions* TheClassGenericFunctions)
+    internal static void ConstructZMethods(classZMethods* a, classMain* TheClassMainObj, classGenericFunctions* TheClassGenericFunctions)
     {
         *(int*)((byte*)a + 2448) = (int)TheClassMainObj;
         *(int*)((byte*)a + 2452) = (int)TheClassGenericFunctions;

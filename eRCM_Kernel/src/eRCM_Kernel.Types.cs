@@ -15,8 +15,9 @@ namespace eRCM_Kernel
 	[StructLayout(LayoutKind.Explicit, Size = 146232)]
 	public unsafe partial struct classZMethods
 	{
-		/// <summary>Mole fractions of the seven mixes, 22 slots a mix, 1-based like the per-mix
-		/// component copies that ciy makes (slot i is the mix's i-th component); ciz reads them.</summary>
+		/// <summary>Mole fractions of the seven mixes, 22 slots a mix, 1-based like the per-mix component
+		/// copies that LoadMixComponents makes (slot i is the mix's i-th component); ComputeMixTerms reads
+		/// them.</summary>
 		[FieldOffset(145000)]
 		public fixed double MoleFractions[7 * 22];
 

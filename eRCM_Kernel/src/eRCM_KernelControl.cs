@@ -150,9 +150,9 @@ namespace eRCM_Kernel
 		}
 
 		/// <summary>
-		/// The unit's flow in MMscfd: cgf finds the cell and the fraction along each axis, cjf
-		/// interpolates the four corners. Outside the table (or with no file) the unit cannot run
-		/// and the flow is 0.
+		/// The unit's flow in MMscfd: FractionBetween finds the cell and the fraction along each axis,
+		/// BilinearInterpolate interpolates the four corners. Outside the table (or with no file) the unit
+		/// cannot run and the flow is 0.
 		/// </summary>
 		public unsafe float CalcFlow(float suctionPsig, float dischargePsig)
 		{
@@ -163,12 +163,12 @@ namespace eRCM_Kernel
 			double tx = -1.0;
 			double ty = -1.0;
 			int a = 0;
-			while (a < suction.Length - 1 && !Module1.cgf(null, suctionPsig, suction[a], suction[a + 1], &tx))
+			while (a < suction.Length - 1 && !Module1.FractionBetween(null, suctionPsig, suction[a], suction[a + 1], &tx))
 			{
 				a++;
 			}
 			int b = 0;
-			while (b < discharge.Length - 1 && !Module1.cgf(null, dischargePsig, discharge[b], discharge[b + 1], &ty))
+			while (b < discharge.Length - 1 && !Module1.FractionBetween(null, dischargePsig, discharge[b], discharge[b + 1], &ty))
 			{
 				b++;
 			}
@@ -176,7 +176,7 @@ namespace eRCM_Kernel
 			{
 				return 0f;
 			}
-			return Module1.cjf(null, flow[a, b], flow[a + 1, b], flow[a, b + 1], flow[a + 1, b + 1], (float)(1.0 - tx), (float)tx, (float)(1.0 - ty), (float)ty);
+			return Module1.BilinearInterpolate(null, flow[a, b], flow[a + 1, b], flow[a, b + 1], flow[a + 1, b + 1], (float)(1.0 - tx), (float)tx, (float)(1.0 - ty), (float)ty);
 		}
 	}
 }

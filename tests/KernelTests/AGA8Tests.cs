@@ -1,4 +1,6 @@
-// AGA8 detail compressibility (classZMethods) through cja, ciy, ciz, ciw, cit, ciu and cjd.
+// AGA8 detail compressibility (classZMethods) through LoadComponentTables, LoadMixComponents,
+// ComputeMixTerms, BracketDensity, PressureFromDensity, CompressibilityFactor and
+// ComponentMolarMass.
 using System;
 using System.Runtime.InteropServices;
 using eRCM_Kernel;
@@ -21,7 +23,7 @@ public unsafe class AGA8Tests : IDisposable
 	void Gas(int mix, int[] ids, double[] x)
 	{
 		*(int*)((byte*)z + 21456) = mix;
-		Module1.cja(z);
+		Module1.LoadComponentTables(z);
 		int[] cid = new int[ids.Length + 1];
 		for (int i = 0; i < ids.Length; i++)
 		{
@@ -29,26 +31,27 @@ public unsafe class AGA8Tests : IDisposable
 			z->MoleFractions[mix * 22 + i + 1] = x[i];
 		}
 		fixed (int* c = cid)
-			Module1.ciy(z, ids.Length, c);
+			Module1.LoadMixComponents(z, ids.Length, c);
 	}
 
-	// Z at (T in K, P in MPa): ciw's bracket must hold P, then bisection on cit inside it.
+	// Z at (T in K, P in MPa): BracketDensity's bracket must hold P, then bisection on
+	// PressureFromDensity inside it.
 	double Z(double t, double p)
 	{
 		int code = 0, liquid = 0;
 		double rho = 0, low = 0, high = 0, pLow = 0, pHigh = 0;
-		Module1.ciz(z, t, *(int*)((byte*)z + 21456));
-		Module1.ciw(z, &code, t, p, &rho, &low, &high, &pLow, &pHigh, &liquid);
+		Module1.ComputeMixTerms(z, t, *(int*)((byte*)z + 21456));
+		Module1.BracketDensity(z, &code, t, p, &rho, &low, &high, &pLow, &pHigh, &liquid);
 		Assert.Equal(0, code);
 		Assert.True(low < high && pLow < p && p < pHigh);
-		Assert.Equal(pHigh, Module1.cit(z, high, t), 12);
+		Assert.Equal(pHigh, Module1.PressureFromDensity(z, high, t), 12);
 		for (int i = 0; i < 100; i++)
 		{
 			double mid = 0.5 * (low + high);
-			if (Module1.cit(z, mid, t) > p) high = mid; else low = mid;
+			if (Module1.PressureFromDensity(z, mid, t) > p) high = mid; else low = mid;
 		}
-		Assert.Equal(p, Module1.cit(z, low, t), 9);
-		return Module1.ciu(z, low, t);
+		Assert.Equal(p, Module1.PressureFromDensity(z, low, t), 9);
+		return Module1.CompressibilityFactor(z, low, t);
 	}
 
 	[Fact]
@@ -77,21 +80,21 @@ public unsafe class AGA8Tests : IDisposable
 		Gas(1, new[] { 1 }, new[] { 1.0 });
 		int code = 0, liquid = 1;
 		double rho = 0, low = 0, high = 0, pLow = 0, pHigh = 0;
-		Module1.ciz(z, 150.0, 1);
-		Module1.ciw(z, &code, 150.0, 3.0, &rho, &low, &high, &pLow, &pHigh, &liquid);
+		Module1.ComputeMixTerms(z, 150.0, 1);
+		Module1.BracketDensity(z, &code, 150.0, 3.0, &rho, &low, &high, &pLow, &pHigh, &liquid);
 		Assert.Equal(1, code);
 		Assert.Equal(-1, liquid);
-		Assert.True(rho > 0 && Module1.cit(z, rho, 150.0) < 3.0);
+		Assert.True(rho > 0 && Module1.PressureFromDensity(z, rho, 150.0) < 3.0);
 	}
 
 	[Fact]
 	public void MolarMassIndexIsClampedTo0Through20()
 	{
 		int n = -3;
-		Assert.Equal(16.043, Module1.cjd(z, &n));
+		Assert.Equal(16.043, Module1.ComponentMolarMass(z, &n));
 		Assert.Equal(0, n);
 		n = 25;
-		Assert.Equal(39.948, Module1.cjd(z, &n));
+		Assert.Equal(39.948, Module1.ComponentMolarMass(z, &n));
 		Assert.Equal(20, n);
 	}
 }

@@ -79,11 +79,11 @@ public unsafe class KernelControlTests : IDisposable
 	public void CgfHandlesZeroWidthAndReversedSpans()
 	{
 		double t;
-		Assert.True(Module1.cgf(null, 10.0, 10.0, 10.0, &t));
+		Assert.True(Module1.FractionBetween(null, 10.0, 10.0, 10.0, &t));
 		Assert.Equal(0.0, t);
-		Assert.False(Module1.cgf(null, 11.0, 10.0, 10.0, &t));
+		Assert.False(Module1.FractionBetween(null, 11.0, 10.0, 10.0, &t));
 		Assert.Equal(-1.0, t);
-		Assert.True(Module1.cgf(null, 15.0, 20.0, 10.0, &t));
+		Assert.True(Module1.FractionBetween(null, 15.0, 20.0, 10.0, &t));
 		Assert.Equal(0.5, t);
 	}
 }

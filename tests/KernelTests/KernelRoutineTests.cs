@@ -39,15 +39,15 @@ public unsafe class KernelRoutineTests : IDisposable
 		}
 	}
 
-	static double Chm(double p, double t) { classOEMSpecific o = default; return Module1.chm(&o, p, p, t, t); }
+	static double Ratio(double p, double t) { classOEMSpecific o = default; return Module1.HeatCapacityRatio(&o, p, p, t, t); }
 
 	[Fact]
 	public void OemRulesAverageTheEndsAndPickBands()
 	{
 		classOEMSpecific o = default;
-		Assert.Equal(1.151, Module1.chm(&o, 100, 300, 80, 240)); // averages 200 and 160
-		Assert.Equal(4.0, Module1.chn(&o, 250, 1, 2, 3, 4, 5, 6, 7, 8));
-		Assert.Equal(0.96969697, Module1.cho(&o, 12), 8); // 1/(1 + 0.375/12)
+		Assert.Equal(1.151, Module1.HeatCapacityRatio(&o, 100, 300, 80, 240)); // averages 200 and 160
+		Assert.Equal(4.0, Module1.ValueForPressureBand(&o, 250, 1, 2, 3, 4, 5, 6, 7, 8));
+		Assert.Equal(0.96969697, Module1.ClearanceFactor(&o, 12), 8); // 1/(1 + 0.375/12)
 	}
 
 	[Theory]
@@ -63,7 +63,7 @@ public unsafe class KernelRoutineTests : IDisposable
 	// = 15.03033875, ratio poly/(poly - 1.98586118) = 1.15223769
 	[InlineData(10, 450, 1.15223769)]
 	public void ChmTemperatureAndPressureBands(double avgPress, double avgTemp, double expected)
-		=> Assert.Equal(expected, Chm(avgPress, avgTemp), 8);
+		=> Assert.Equal(expected, Ratio(avgPress, avgTemp), 8);
 
 	[Theory]
 	[InlineData(14.99, 0)]
@@ -78,15 +78,15 @@ public unsafe class KernelRoutineTests : IDisposable
 	public void ChnEightPressureBands(double avgPress, double expected)
 	{
 		classOEMSpecific o = default;
-		Assert.Equal(expected, Module1.chn(&o, avgPress, 1, 2, 3, 4, 5, 6, 7, 8));
+		Assert.Equal(expected, Module1.ValueForPressureBand(&o, avgPress, 1, 2, 3, 4, 5, 6, 7, 8));
 	}
 
 	[Fact]
 	public void ChoIsFixedBelowTenAndMeetsTheFormulaThere()
 	{
 		classOEMSpecific o = default;
-		Assert.Equal(0.96385542, Module1.cho(&o, 4)); // the formula would give 0.914
-		Assert.Equal(0.96385542, Module1.cho(&o, 10), 8); // 1/1.0375
+		Assert.Equal(0.96385542, Module1.ClearanceFactor(&o, 4)); // the formula would give 0.914
+		Assert.Equal(0.96385542, Module1.ClearanceFactor(&o, 10), 8); // 1/1.0375
 	}
 
 	[Fact]
@@ -207,7 +207,7 @@ public unsafe class KernelRoutineTests : IDisposable
 	public void ChlZeroesItsTablesAndNothingElse()
 	{
 		byte* b = Alloc(sizeof(classNetRodLoads), 0xA5);
-		Module1.chl((classNetRodLoads*)b);
+		Module1.ClearRodLoadTables((classNetRodLoads*)b);
 		// zeroed spans [from, to): the 361-step columns, scalars, row tables, small blocks, flag
 		int[] zero = { 0, 20316, 20320, 55824, 55856, 55920, 55932, 55933, 55936, 55940, 55944, 278337 };
 		for (int i = 0, s = 0; i < sizeof(classNetRodLoads); i++)
@@ -221,8 +221,8 @@ public unsafe class KernelRoutineTests : IDisposable
 	[Fact]
 	public void SmallMaths()
 	{
-		Assert.Equal(2f, Module1.cin(2, 8)); // fixed point of the cube-root step
-		Assert.Equal(1.7f, Module1.cin(1, 8), 6); // (1 + 16) * 1 / (2 + 8)
+		Assert.Equal(2f, Module1.CubeRootStep(2, 8)); // fixed point of the cube-root step
+		Assert.Equal(1.7f, Module1.CubeRootStep(1, 8), 6); // (1 + 16) * 1 / (2 + 8)
 		Assert.Equal(1024.0, Module1.PowInt(2, 10));
 		Assert.Equal(0.25, Module1.PowInt(2, -2));
 		Assert.Equal(2.5, Module1.cjr(3f, 2.5));

@@ -206,7 +206,7 @@ internal partial class Module1
 		dx* ptr = cby((iu*)_This, _Newcapacity);
 		_This->_Myfirst = ptr;
 		_This->_Mylast = ptr;
-		_This->_Myend = (dx*)((long)_Newcapacity * 24L + (nint)ptr);
+		_This->_Myend = (dx*)(_Newcapacity * 24L + (nint)ptr);
 	}
 
 	/// <summary>
@@ -403,7 +403,7 @@ internal partial class Module1
 			atu();
 		}
 		uint num = _Count << 3;
-		void* memory = ((num != 0) ? ((num >= 4096) ? blq(num) : @new(num)) : null);
+		void* memory = (num != 0) ? ((num >= 4096) ? blq(num) : @new(num)) : null;
 		return (double*)memory;
 	}
 
@@ -427,7 +427,7 @@ internal partial class Module1
 			atu();
 		}
 		uint num = _Count * 24;
-		void* memory = ((num != 0) ? ((num >= 4096) ? blq(num) : @new(num)) : null);
+		void* memory = (num != 0) ? ((num >= 4096) ? blq(num) : @new(num)) : null;
 		return (dx*)memory;
 	}
 
@@ -627,7 +627,7 @@ internal partial class Module1
 	internal static unsafe oo* cdb(oo** _Val, void** _New_val)
 	{
 		oo* result = *_Val;
-		*_Val = (oo*)(*_New_val);
+		*_Val = (oo*)*_New_val;
 		return result;
 	}
 
@@ -649,7 +649,7 @@ internal partial class Module1
 	internal static unsafe ip* cde(ip** _Val, void** _New_val)
 	{
 		ip* result = *_Val;
-		*_Val = (ip*)(*_New_val);
+		*_Val = (ip*)*_New_val;
 		return result;
 	}
 
@@ -669,7 +669,7 @@ internal partial class Module1
 	internal static unsafe float* cdh(float** _Val, void** _New_val)
 	{
 		float* result = *_Val;
-		*_Val = (float*)(*_New_val);
+		*_Val = (float*)*_New_val;
 		return result;
 	}
 
@@ -689,7 +689,7 @@ internal partial class Module1
 	internal static unsafe ix* cdk(ix** _Val, void** _New_val)
 	{
 		ix* result = *_Val;
-		*_Val = (ix*)(*_New_val);
+		*_Val = (ix*)*_New_val;
 		return result;
 	}
 

@@ -11,7 +11,7 @@ internal partial class Module1
         // The element count is _Right's used size, not its capacity, so the copy gets only the
         // elements in use.
         bsv(self, (uint)(_Right->_Mylast - _Right->_Myfirst), &_Right->_Myfirst, &_Right->_Mylast);
-        return (self);
+        return self;
     }
 
     internal static unsafe std.im* bqs(std.im* self)
@@ -19,12 +19,12 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.ip* bqt(std.io* self, uint _Pos)
     {
-        return (self->_Myfirst + _Pos);
+        return self->_Myfirst + _Pos;
     }
 
     internal static unsafe uint bqu(std.io* self)
@@ -34,7 +34,7 @@ internal partial class Module1
 
     internal static unsafe float* bqv(std.ip* self, uint _Pos)
     {
-        return (self->_Myfirst + _Pos);
+        return self->_Myfirst + _Pos;
     }
 
     /// <summary>
@@ -57,12 +57,12 @@ internal partial class Module1
 
     internal static unsafe std.ix* bqz(std.iq* self, uint _Pos)
     {
-        return (self->_Myfirst + _Pos);
+        return self->_Myfirst + _Pos;
     }
 
     internal static unsafe uint* bra(std.ix* self, uint _Pos)
     {
-        return (self->_Myfirst + _Pos);
+        return self->_Myfirst + _Pos;
     }
 
     /// <summary>
@@ -82,7 +82,7 @@ internal partial class Module1
         }
         
         uint _Old_size = self->_Mysize;
-        return (bsz(bef((std.gx*)self), _Old_size, _Off, _Ptr, (uint)(_Tmp - _Ptr)));
+        return bsz(bef((std.gx*)self), _Old_size, _Off, _Ptr, (uint)(_Tmp - _Ptr));
     }
 
     internal static unsafe uint brc(std.dx* self, char* _Ptr, uint _Off)
@@ -98,7 +98,7 @@ internal partial class Module1
         }
         
         uint _Old_size = self->_Mysize;
-        return (bta(bef((std.gx*)self), _Old_size, _Off, _Ptr, (uint)(_Tmp - _Ptr)));
+        return bta(bef((std.gx*)self), _Old_size, _Off, _Ptr, (uint)(_Tmp - _Ptr));
     }
 
     internal static unsafe void brd(std.dx* self, uint _New_size, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.U2)] char _Ch)
@@ -113,7 +113,7 @@ internal partial class Module1
         }
         else
         {
-            bet(self, (_New_size - _Old_size), _Ch);
+            bet(self, _New_size - _Old_size, _Ch);
         }
     }
 
@@ -121,13 +121,13 @@ internal partial class Module1
     {
         sbyte* _Ptr = drc((std.gu*)self);
         result->_Ptr = _Ptr + self->_Mysize;
-        return (result);
+        return result;
     }
 
     internal static unsafe std.ib* brf(std.dv* self, std.ib* result)
     {
         result->_Ptr = drc((std.gu*)self);
-        return (result);
+        return result;
     }
 
     internal static unsafe void brg(std.el* self, std.dx* _Str, int _Mode, int _Prot)
@@ -139,7 +139,7 @@ internal partial class Module1
     internal static unsafe std.ib* brh(std.ib* self, sbyte* _Parg, std._Container_base0* _Pstring)
     {
         self->_Ptr = _Parg;
-        return (self);
+        return self;
     }
 
     internal static unsafe int* brk(int* _Arg)
@@ -153,13 +153,13 @@ internal partial class Module1
     internal static unsafe std.chrono.mv* brl(std.chrono.mv* self, std.chrono.mv* _Left, std.chrono.mv* _Right)
     {
         self->__rep = _Left->__rep - _Right->__rep;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.chrono.nc* brm(std.chrono.nc* self, long* _Val)
     {
         self->__rep = *_Val;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.gi* brn(std.gi* _Arg)
@@ -241,7 +241,7 @@ internal partial class Module1
                 double* _Ptr = _Oldlast;
                 // The new elements are built starting at the old end, and _Mylast moves to the end
                 // of the last one built.
-                self->_Mylast = buo(_Ptr, (_Newsize - _Oldsize), (std.nm*)self);
+                self->_Mylast = buo(_Ptr, _Newsize - _Oldsize, (std.nm*)self);
             }
         }
         
@@ -261,10 +261,10 @@ internal partial class Module1
         // the insertion point.
         if(_Whereptr != (uint)self->_Myend)
         {
-            return (buq(self, value));
+            return buq(self, value);
         }
         
-        return (bur(self, _Whereptr, value));
+        return bur(self, _Whereptr, value);
     }
 
     internal static unsafe std.mt* brz(std.mt* _Val)
@@ -285,7 +285,7 @@ internal partial class Module1
     {
         double* _Tmp = *_Val;
         *_Val = (double*)*_New_val;
-        return (_Tmp);
+        return _Tmp;
     }
 
     internal static unsafe std.nn* bsd(std.nn* self, std._One_then_variadic_args_t _Tag, std.nm* _Val1, double** _Objs0, double** _Objs1, double** _Objs2)
@@ -293,7 +293,7 @@ internal partial class Module1
         self->_Myfirst = *_Objs0;
         self->_Mylast = *_Objs1;
         self->_Myend = *_Objs2;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.nn* bse(std.nn* self, std._One_then_variadic_args_t _Tag, std.nm* _Val1)
@@ -301,7 +301,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.nn* bsg(std.nn* self, std._Zero_then_variadic_args_t _Tag)
@@ -309,7 +309,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     /// <summary>
@@ -359,10 +359,10 @@ internal partial class Module1
         uint _Ptr_cont = (uint)self->_Mylast;
         if(_Ptr_cont != (uint)self->_Myend)
         {
-            return (bvl(self, value));
+            return bvl(self, value);
         }
         
-        return (bvm(self, _Ptr_cont, value));
+        return bvm(self, _Ptr_cont, value);
     }
 
     internal static unsafe std.iu* bsr(std.iu* _Arg)
@@ -374,7 +374,7 @@ internal partial class Module1
     {
         std.dx* _Tmp = *_Val;
         *_Val = (std.dx*)*_New_val;
-        return (_Tmp);
+        return _Tmp;
     }
 
     internal static unsafe std.jf* bst(std.jf* self, std._One_then_variadic_args_t _Tag, std.iu* _Val1, std.dx** _Objs0, std.dx** _Objs1, std.dx** _Objs2)
@@ -382,7 +382,7 @@ internal partial class Module1
         self->_Myfirst = *_Objs0;
         self->_Mylast = *_Objs1;
         self->_Myend = *_Objs2;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.jf* bsu(std.jf* self, std._One_then_variadic_args_t _Tag, std.iu* _Val1)
@@ -390,7 +390,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.jf* bsw(std.jf* self, std._Zero_then_variadic_args_t _Tag)
@@ -398,7 +398,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe void bsx(float* _First, float* _Last, std.iw* _Al)
@@ -425,7 +425,7 @@ internal partial class Module1
 
     internal static unsafe std.nm* bte(std.nm* self, std.nm* _Al)
     {
-        return (self);
+        return self;
     }
 
     internal static unsafe long btf(std.chrono.mv* self)
@@ -435,52 +435,52 @@ internal partial class Module1
 
     internal static unsafe std.nm* btg(std.mt* self)
     {
-        return ((std.nm*)self);
+        return (std.nm*)self;
     }
 
     internal static unsafe std.nm* drn(std.mt* self)
     {
-        return ((std.nm*)self);
+        return (std.nm*)self;
     }
 
     internal static unsafe std.no* bti(std.nj* self)
     {
-        return ((std.no*)self);
+        return (std.no*)self;
     }
 
     internal static unsafe std.nq* btk(std.nk* self)
     {
-        return ((std.nq*)self);
+        return (std.nq*)self;
     }
 
     internal static unsafe std.ns* btm(std.nl* self)
     {
-        return ((std.ns*)self);
+        return (std.ns*)self;
     }
 
     internal static unsafe std.hx* bto(std.fp* self)
     {
-        return ((std.hx*)self);
+        return (std.hx*)self;
     }
 
     internal static unsafe std.iu* btq(std.iu* self, std.iu* _Al)
     {
-        return (self);
+        return self;
     }
 
     internal static unsafe std.iu* btr(std.im* self)
     {
-        return ((std.iu*)self);
+        return (std.iu*)self;
     }
 
     internal static unsafe std.iu* drs(std.im* self)
     {
-        return ((std.iu*)self);
+        return (std.iu*)self;
     }
 
     internal static unsafe std.iw* btt(std.ip* self)
     {
-        return ((std.iw*)self);
+        return (std.iw*)self;
     }
 
     [return: System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.U1)]
@@ -498,7 +498,7 @@ internal partial class Module1
     internal static unsafe std.cq* bub(std.cq* self, sbyte* _Parg, std._Container_base0* _Pstring)
     {
         self->_Ptr = _Parg;
-        return (self);
+        return self;
     }
 
     internal static unsafe sbyte* buc(std.ib* self)
@@ -534,7 +534,7 @@ internal partial class Module1
         }
         else
         {
-            equal = (wmemcmp(_Left_cont, _Right_cont, _Left_size) == 0);
+            equal = wmemcmp(_Left_cont, _Right_cont, _Left_size) == 0;
         }
         
         return equal;
@@ -561,13 +561,13 @@ internal partial class Module1
     [System.Runtime.CompilerServices.SpecialName]
     internal static unsafe std.nm* bui(std.nm* self, std.nm* _Right)
     {
-        return (self);
+        return self;
     }
 
     [System.Runtime.CompilerServices.SpecialName]
     internal static unsafe std.iu* buj(std.iu* self, std.iu* _Right)
     {
-        return (self);
+        return self;
     }
 
     /// <summary>
@@ -702,7 +702,7 @@ internal partial class Module1
         ayx(self->_Mylast, value);
         std.dx* _Result = self->_Mylast;
         self->_Mylast = _Result + 1;
-        return (_Result);
+        return _Result;
     }
 
     internal static unsafe std.iu* bvn(std.iu* _Arg)
@@ -738,12 +738,12 @@ internal partial class Module1
 
     internal static unsafe uint bvu(char* _Haystack, uint _Haystack_length, char* _Needle, uint _Needle_length)
     {
-        return (__std_find_last_of_trivial_pos_2(_Haystack, _Haystack_length, _Needle, _Needle_length));
+        return __std_find_last_of_trivial_pos_2(_Haystack, _Haystack_length, _Needle, _Needle_length);
     }
 
     internal static unsafe uint bvv(char* _Haystack, uint _Haystack_length, char* _Needle, uint _Needle_length)
     {
-        return (__std_find_first_of_trivial_pos_2(_Haystack, _Haystack_length, _Needle, _Needle_length));
+        return __std_find_first_of_trivial_pos_2(_Haystack, _Haystack_length, _Needle, _Needle_length);
     }
 
     internal static unsafe sbyte* bvx(sbyte* _Ptr)
@@ -753,12 +753,12 @@ internal partial class Module1
 
     internal static unsafe std.nm* bwa(std.nn* self)
     {
-        return ((std.nm*)self);
+        return (std.nm*)self;
     }
 
     internal static unsafe std.nm* dru(std.nn* self)
     {
-        return ((std.nm*)self);
+        return (std.nm*)self;
     }
 
     internal static unsafe std.nu* bwb(std.nu* self, double* _First, double* _Last, double* _End)
@@ -766,7 +766,7 @@ internal partial class Module1
         self->_Myfirst = _First;
         self->_Mylast = _Last;
         self->_Myend = _End;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.nu* bwb(std.nu* self)
@@ -774,7 +774,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe void bwc(std.nx* self)
@@ -804,12 +804,12 @@ internal partial class Module1
 
     internal static unsafe std.nm* bui(std.nm* self)
     {
-        return (self);
+        return self;
     }
 
     internal static unsafe std.no* bwg(std.np* self)
     {
-        return ((std.no*)self);
+        return (std.no*)self;
     }
 
     internal static unsafe eRCM_Kernel.classZMethods.ProSimPreCalcAllDataType* bwj(std.no* self, uint _Count)
@@ -832,7 +832,7 @@ internal partial class Module1
 
     internal static unsafe std.nq* bwl(std.nr* self)
     {
-        return ((std.nq*)self);
+        return (std.nq*)self;
     }
 
     internal static unsafe int* bwo(std.nq* self, uint _Count)
@@ -850,7 +850,7 @@ internal partial class Module1
 
     internal static unsafe std.ns* bwq(std.nt* self)
     {
-        return ((std.ns*)self);
+        return (std.ns*)self;
     }
 
     internal static unsafe short* bwt(std.ns* self, uint _Count)
@@ -868,7 +868,7 @@ internal partial class Module1
 
     internal static unsafe std.hx* bww(std.hd* self)
     {
-        return ((std.hx*)self);
+        return (std.hx*)self;
     }
 
     internal static unsafe eRCM_Kernel.classMain.ProSimDataTable* bwz(std.hx* self, uint _Count)
@@ -887,17 +887,17 @@ internal partial class Module1
 
     internal static unsafe std.iw* bxb(std.je* self)
     {
-        return ((std.iw*)self);
+        return (std.iw*)self;
     }
 
     internal static unsafe std.iu* bxd(std.jf* self)
     {
-        return ((std.iu*)self);
+        return (std.iu*)self;
     }
 
     internal static unsafe std.iu* dsa(std.jf* self)
     {
-        return ((std.iu*)self);
+        return (std.iu*)self;
     }
 
     internal static unsafe std.me* bxe(std.me* self, std.dx* _First, std.dx* _Last, std.dx* _End)
@@ -905,7 +905,7 @@ internal partial class Module1
         self->_Myfirst = _First;
         self->_Mylast = _Last;
         self->_Myend = _End;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.me* bxe(std.me* self)
@@ -913,7 +913,7 @@ internal partial class Module1
         self->_Myfirst = null;
         self->_Mylast = null;
         self->_Myend = null;
-        return (self);
+        return self;
     }
 
     internal static unsafe void bxf(std.ob* self)
@@ -938,7 +938,7 @@ internal partial class Module1
 
     internal static unsafe std.iu* buj(std.iu* self)
     {
-        return (self);
+        return self;
     }
 
     internal static unsafe float* bxj(std.iw* self, uint _Count)
@@ -964,13 +964,13 @@ internal partial class Module1
         
         self->_Mysize = _Off;
         *(drb((std.gx*)self) + _Off) = '\0';
-        return (self);
+        return self;
     }
 
     internal static unsafe std.dx* ayu(std.dx* self, [System.Runtime.InteropServices.MarshalAsAttribute(System.Runtime.InteropServices.UnmanagedType.U2)] char _Ch)
     {
         bue(self, _Ch);
-        return (self);
+        return self;
     }
 
     internal static unsafe void bxn(std.dv* self, uint _New_size)
@@ -989,13 +989,13 @@ internal partial class Module1
         
         self->_Mysize = _Off;
         *(drc((std.gu*)self) + _Off) = 0;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.dv* bxo(std.dv* self, sbyte _Ch)
     {
         bfb(self, _Ch);
-        return (self);
+        return self;
     }
 
     /// <summary>
@@ -1034,7 +1034,7 @@ internal partial class Module1
             delete(self, 12);
         }
         
-        return (self);
+        return self;
     }
 
     /// <summary>
@@ -1048,7 +1048,7 @@ internal partial class Module1
             delete(self, 84);
         }
         
-        return (self);
+        return self;
     }
 
     internal static unsafe void bxr(eRCM_Kernel.classZMethods.ProSimPreCalcAllDataType* self)
@@ -1058,7 +1058,7 @@ internal partial class Module1
 
     internal static unsafe double* bxt(std.nm* _Al, uint* _Count)
     {
-        return (cbu(_Al, *_Count));
+        return cbu(_Al, *_Count);
     }
 
     internal static unsafe double* bxu(double* _First, double* _Last, double* _Dest, std.nm* _Al)
@@ -1181,7 +1181,7 @@ internal partial class Module1
 
     internal static unsafe std.dx* byt(std.iu* _Al, uint* _Count)
     {
-        return (cby(_Al, *_Count));
+        return cby(_Al, *_Count);
     }
 
     internal static unsafe std.dx* byv(std.dx** _It)
@@ -1233,7 +1233,7 @@ internal partial class Module1
             atu();
         }
         
-        return (_Count * 12);
+        return _Count * 12;
     }
 
     internal static uint bzf(uint _Count)
@@ -1243,7 +1243,7 @@ internal partial class Module1
             atu();
         }
         
-        return (_Count * sizeof(float));
+        return _Count * sizeof(float);
     }
 
     /// <summary>
@@ -1256,7 +1256,7 @@ internal partial class Module1
             atu();
         }
         
-        return (_Count * 84);
+        return _Count * 84;
     }
 
     /// <summary>
@@ -1267,7 +1267,7 @@ internal partial class Module1
     {
         float* _Mylast = self->_Mylast;
         self->_Myfirst = _Mylast;
-        return (_Mylast);
+        return _Mylast;
     }
 
     internal static unsafe void bzi(std.oi* self)
@@ -1282,14 +1282,14 @@ internal partial class Module1
         self->_Myfirst = _Dest;
         self->_Mylast = _Dest;
         self->_Al = _Al_;
-        return (self);
+        return self;
     }
 
     internal static unsafe std.dx* bzk(std.oh* self)
     {
         std.dx* _Mylast = self->_Mylast;
         self->_Myfirst = _Mylast;
-        return (_Mylast);
+        return _Mylast;
     }
 
     internal static unsafe std.oh* bzm(std.oh* self, std.dx* _Dest, std.iu* _Al_)
@@ -1297,6 +1297,6 @@ internal partial class Module1
         self->_Myfirst = _Dest;
         self->_Mylast = _Dest;
         self->_Al = _Al_;
-        return (self);
+        return self;
     }
 }

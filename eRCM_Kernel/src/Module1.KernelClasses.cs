@@ -37,7 +37,7 @@ unsafe internal partial class Module1
         for (int step = 0; step < 361; step++)
         {
             byte* column = p + step * 8;
-            *(double*)(column) = 0.0;
+            *(double*)column = 0.0;
             *(double*)(column + 2888) = 0.0;
             *(double*)(column + 5776) = 0.0;
             *(double*)(column + 8664) = 0.0;
@@ -662,13 +662,13 @@ unsafe internal partial class Module1
             else
             {
                 cke(begin, last, _Val);
-                *((int*)a + 1) = ckd(*((int*)a + 1), _Newsize - size, (float*)_Val, (std.iw*)a);
+                *((int*)a + 1) = ckd(*((int*)a + 1), _Newsize - size, _Val, (std.iw*)a);
             }
         }
         else
         {
             ckj(a, _Newsize);
-            *((int*)a + 1) = ckd(*(int*)a, _Newsize, (float*)_Val, (std.iw*)a);
+            *((int*)a + 1) = ckd(*(int*)a, _Newsize, _Val, (std.iw*)a);
         }
     }
 
@@ -774,6 +774,6 @@ unsafe internal partial class Module1
 
     internal static std.iw* cdu(std.iw* a)
     {
-        return (std.iw*)a;
+        return a;
     }
 }

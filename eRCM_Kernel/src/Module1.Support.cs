@@ -374,7 +374,7 @@ internal partial class Module1
 		Tidy((void**)Self);
 		Self->_Myfirst = block;
 		Self->_Mylast = block + oldSize + 1;
-		Self->_Myend = (dx*)((long)capacity * 24L + (nint)block);
+		Self->_Myend = (dx*)(capacity * 24L + (nint)block);
 		return block + index;
 	}
 

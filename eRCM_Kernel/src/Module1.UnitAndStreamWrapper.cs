@@ -669,7 +669,7 @@ internal partial class Module1
 		if (reference != null)
 		{
 			dik((msclr.uv*)reference);
-			delete((void*)reference, 4u);
+			delete(reference, 4u);
 		}
 	}
 

@@ -116,16 +116,8 @@ unsafe internal partial class Module1
     internal static double HeatCapacityRatio(classOEMSpecific* a, double InletPress, double OutletPress, double InletTemp, double OutletTemp)
     {
         double result;
-        double lowTempRatio;
-        double midTempRatio;
-        double highTempRatio;
-        double scaledTemp;
-        double poly;
-        double AvgPress;
-        double AvgTemp;
-
-        AvgTemp = 0.5 * (InletTemp + OutletTemp);
-        AvgPress = 0.5 * (InletPress + OutletPress);
+        double AvgTemp = 0.5 * (InletTemp + OutletTemp);
+        double AvgPress = 0.5 * (InletPress + OutletPress);
         if (AvgTemp >= 420.0)
         {
             if (AvgTemp >= 440.0)
@@ -133,51 +125,49 @@ unsafe internal partial class Module1
                 if (AvgPress >= 15.0)
                 {
                     if (AvgPress >= 1000.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 800.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 500.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 300.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 200.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 100.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else if (AvgPress >= 30.0)
-                        highTempRatio = 1.12;
+                        result = 1.12;
                     else
-                        highTempRatio = 1.124;
-                    result = highTempRatio;
+                        result = 1.124;
                 }
                 else
                 {
                     // Multiplying by 5/9 converts the temperature scale before the cubic fit. The
                     // ratio poly/(poly - 1.98586118) then has the form Cp/(Cp - R).
-                    scaledTemp = AvgTemp * 5.0 * 0.1111111111111111;
-                    poly = ((scaledTemp * 7.678E-9 - 3.789E-5) * scaledTemp + 0.07314998) * scaledTemp - 1.009;
+                    double scaledTemp = AvgTemp * 5.0 * 0.1111111111111111;
+                    double poly = ((scaledTemp * 7.678E-9 - 3.789E-5) * scaledTemp + 0.07314998) * scaledTemp - 1.009;
                     result = poly / (poly - 1.98586118);
                 }
             }
             else if (AvgPress >= 15.0)
             {
                 if (AvgPress >= 1000.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 800.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 500.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 300.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 200.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 100.0)
-                    midTempRatio = 1.1488;
+                    result = 1.1488;
                 else if (AvgPress >= 30.0)
-                    midTempRatio = 1.13;
+                    result = 1.13;
                 else
-                    midTempRatio = 1.102;
-                result = midTempRatio;
+                    result = 1.102;
             }
             else
             {
@@ -187,22 +177,21 @@ unsafe internal partial class Module1
         else if (AvgPress >= 15.0)
         {
             if (AvgPress >= 1000.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 800.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 500.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 300.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 200.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 100.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else if (AvgPress >= 30.0)
-                lowTempRatio = 1.151;
+                result = 1.151;
             else
-                lowTempRatio = 1.1634;
-            result = lowTempRatio;
+                result = 1.1634;
         }
         else
         {
@@ -278,9 +267,7 @@ unsafe internal partial class Module1
     /// </summary>
     internal static float CubeRootStep(float a, float R)
     {
-        float cube;
-
-        cube = a * a * a;
+        float cube = a * a * a;
         return (cube + R + R) * a / (cube * 2.0f + R);
     }
 
@@ -290,13 +277,9 @@ unsafe internal partial class Module1
     /// </summary>
     internal static double PressureFromDensity(classZMethods* a, double d, double t)
     {
-        double result;
-        double z;
-
-        z = CompressibilityFactor(a, d, t) * d;
+        double z = CompressibilityFactor(a, d, t) * d;
         int mix = *(int*)((byte*)a + 21456);
-        result = *(double*)((byte*)a + 25888 + mix * 8) * z * t;
-        return result;
+        return *(double*)((byte*)a + 25888 + mix * 8) * z * t;
     }
 
     /// <summary>
@@ -536,26 +519,20 @@ unsafe internal partial class Module1
     /// </summary>
     internal static double ComponentMolarMass(classZMethods* a, int* n)
     {
-        double result;
-        int requested;
-
-        requested = *n;
         if (*n < 0)
         {
             *n = 0;
         }
-        else if (requested > 20)
+        else if (*n > 20)
         {
             *n = 20;
         }
         LoadComponentTables(a);
-        result = *(double*)((byte*)a + 5624 + *n * 8);
-        return result;
+        return *(double*)((byte*)a + 5624 + *n * 8);
     }
 
     internal static float BilinearInterpolate(classZMethods* a, float Q11, float Q21, float Q12, float Q22, float m1, float m2, float m3, float m4)
     {
-
         return (Q11 * m1 + Q21 * m2) * m3 + (Q12 * m1 + Q22 * m2) * m4;
     }
 

@@ -12,14 +12,14 @@ using std;
 /// </summary>
 internal partial class Module1
 {
-	/// <summary>Rankine offset: degrees F plus ahz gives degrees R.</summary>
-	internal const double ahz = 459.67;
+	/// <summary>Degrees F plus this offset give degrees R.</summary>
+	internal const double RankineOffset = 459.67;
 
 	/// <summary>pi/4, the area of a circle per squared diameter.</summary>
-	internal const double aia = Math.PI / 4.0;
+	internal const double QuarterPi = Math.PI / 4.0;
 
 	/// <summary>5/9, the size of a Fahrenheit degree in kelvin.</summary>
-	internal const double aic = 5.0 / 9.0;
+	internal const double KelvinPerFahrenheitDegree = 5.0 / 9.0;
 
 	[DllImport("msvcp140.dll", SetLastError = true, CallingConvention = CallingConvention.ThisCall)]
 	[MethodImpl(MethodImplOptions.Unmanaged)]

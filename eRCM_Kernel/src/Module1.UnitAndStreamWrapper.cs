@@ -226,16 +226,16 @@ internal partial class Module1
 			float outer = *(float*)(cylinder - 80);
 			float innerHead = *(float*)cylinder;
 			// Area difference is outer squared minus rod squared, for the head end and the crank
-			// end. The values are scaled by aia, and by stroke/1728 (0.0005787 = 1/1728) to get
+			// end. The values are scaled by pi/4, and by stroke/1728 (0.0005787 = 1/1728) to get
 			// cubic feet per stroke when the inputs are in inches.
 			double outerSquared = Math.Pow(outer, 2d);
 			double headDifference = outerSquared - Math.Pow(innerHead, 2d);
-			*(float*)(cylinder + 89944) = (float)(headDifference * aia);
+			*(float*)(cylinder + 89944) = (float)(headDifference * QuarterPi);
 			float innerCrank = *(float*)(cylinder - 40);
 			double crankDifference = outerSquared - Math.Pow(innerCrank, 2d);
-			*(float*)(cylinder + 89984) = (float)(crankDifference * aia);
-			*(float*)(cylinder + 123152) = (float)(headDifference * aia * *(float*)(self + 84) * 0.0005787037037037037);
-			*(float*)(cylinder + 123192) = (float)(crankDifference * aia * *(float*)(self + 84) * 0.0005787037037037037);
+			*(float*)(cylinder + 89984) = (float)(crankDifference * QuarterPi);
+			*(float*)(cylinder + 123152) = (float)(headDifference * QuarterPi * *(float*)(self + 84) * 0.0005787037037037037);
+			*(float*)(cylinder + 123192) = (float)(crankDifference * QuarterPi * *(float*)(self + 84) * 0.0005787037037037037);
 			cylinder += 4;
 		}
 		byte* column = self + 120536;
@@ -381,9 +381,9 @@ internal partial class Module1
 			float exponentBase = *(float*)cylinder;
 			float exponent = (exponentBase - 1f) / exponentBase;
 			float temperature = *(float*)(cylinder - 58844);
-			*(float*)(cylinder - 520) = (float)((float)Math.Pow(headRatio, exponent) * (temperature + ahz) - ahz);
+			*(float*)(cylinder - 520) = (float)((float)Math.Pow(headRatio, exponent) * (temperature + RankineOffset) - RankineOffset);
 			float crankRatio = *(float*)(cylinder + 28920);
-			*(float*)(cylinder - 480) = (float)((float)Math.Pow(crankRatio, exponent) * (temperature + ahz) - ahz);
+			*(float*)(cylinder - 480) = (float)((float)Math.Pow(crankRatio, exponent) * (temperature + RankineOffset) - RankineOffset);
 			cylinder += 4;
 		}
 	}
@@ -599,11 +599,11 @@ internal partial class Module1
 			float inner = *(float*)cylinder;
 			float innerSquared = inner * inner;
 			float otherTemperature = *(float*)(cylinder + 58164);
-			double displacement = (outerSquared - innerSquared) * aia * *(float*)(self + 84) * 0.0005787037037037037;
+			double displacement = (outerSquared - innerSquared) * QuarterPi * *(float*)(self + 84) * 0.0005787037037037037;
 			double speed = *(int*)(self + 76);
 			float clearanceOffset = *(float*)(self + 92);
 			float inverseScale = 1f / *(float*)(self + 96);
-			double referenceTemperature = *(float*)(self + 100) + ahz;
+			double referenceTemperature = *(float*)(self + 100) + RankineOffset;
 			float suctionTemperature = *(float*)(cylinder - 160);
 			float factor = *(float*)(self + 88068);
 			// Flow capacity is computed from displacement times rpm, scaled by a 0.00144
@@ -611,8 +611,8 @@ internal partial class Module1
 			// base temperature over the suction temperature, and by the factor at offset 88068.
 			// The result is divided by the per-end coefficient. The smaller of the suction and
 			// discharge estimates is kept, along with their ratio.
-			float first = (float)(*(float*)(cylinder + 58084) * displacement * speed * 0.00144 * ((*(float*)(cylinder + 57924) + clearanceOffset) * inverseScale) * (referenceTemperature / (suctionTemperature + ahz) * factor) / *(float*)(cylinder + 87644));
-			float second = (float)(*(float*)(cylinder + 58004) * displacement * speed * 0.00144 * ((*(float*)(cylinder + 57844) + clearanceOffset) * inverseScale) * (referenceTemperature / (otherTemperature + ahz) * factor) / *(float*)(cylinder + 87724));
+			float first = (float)(*(float*)(cylinder + 58084) * displacement * speed * 0.00144 * ((*(float*)(cylinder + 57924) + clearanceOffset) * inverseScale) * (referenceTemperature / (suctionTemperature + RankineOffset) * factor) / *(float*)(cylinder + 87644));
+			float second = (float)(*(float*)(cylinder + 58004) * displacement * speed * 0.00144 * ((*(float*)(cylinder + 57844) + clearanceOffset) * inverseScale) * (referenceTemperature / (otherTemperature + RankineOffset) * factor) / *(float*)(cylinder + 87724));
 			*(float*)(cylinder + 58244) = first / second;
 			if (first < second)
 			{
@@ -625,14 +625,14 @@ internal partial class Module1
 			float crankInner = *(float*)(cylinder - 40);
 			innerSquared = crankInner * crankInner;
 			otherTemperature = *(float*)(cylinder + 58204);
-			double crankDisplacement = (outerSquared - innerSquared) * aia * *(float*)(self + 84) * 0.0005787037037037037;
+			double crankDisplacement = (outerSquared - innerSquared) * QuarterPi * *(float*)(self + 84) * 0.0005787037037037037;
 			double crankSpeed = *(int*)(self + 76);
 			float crankClearanceOffset = *(float*)(self + 92);
 			float crankInverseScale = 1f / *(float*)(self + 96);
-			double crankReferenceTemperature = *(float*)(self + 100) + ahz;
+			double crankReferenceTemperature = *(float*)(self + 100) + RankineOffset;
 			float crankFactor = *(float*)(self + 88068);
-			first = (float)(*(float*)(cylinder + 58124) * crankDisplacement * crankSpeed * 0.00144 * ((*(float*)(cylinder + 57964) + crankClearanceOffset) * crankInverseScale) * (crankReferenceTemperature / (suctionTemperature + ahz) * crankFactor) / *(float*)(cylinder + 87684));
-			second = (float)(*(float*)(cylinder + 58044) * crankDisplacement * crankSpeed * 0.00144 * ((*(float*)(cylinder + 57884) + crankClearanceOffset) * crankInverseScale) * (crankReferenceTemperature / (otherTemperature + ahz) * crankFactor) / *(float*)(cylinder + 87764));
+			first = (float)(*(float*)(cylinder + 58124) * crankDisplacement * crankSpeed * 0.00144 * ((*(float*)(cylinder + 57964) + crankClearanceOffset) * crankInverseScale) * (crankReferenceTemperature / (suctionTemperature + RankineOffset) * crankFactor) / *(float*)(cylinder + 87684));
+			second = (float)(*(float*)(cylinder + 58044) * crankDisplacement * crankSpeed * 0.00144 * ((*(float*)(cylinder + 57884) + crankClearanceOffset) * crankInverseScale) * (crankReferenceTemperature / (otherTemperature + RankineOffset) * crankFactor) / *(float*)(cylinder + 87764));
 			*(float*)(cylinder + 58284) = first / second;
 			if (first < second)
 			{
@@ -843,9 +843,9 @@ internal partial class Module1
 		{
 			return 0.0;
 		}
-		// temperatureK is formed from TempF plus ahz scaled by aic; the 373.16 numerator and the
+		// temperatureK is TempF in degrees R scaled to kelvin; the 373.16 numerator and the
 		// 0.0026798156286847465 factor (1/373.16) assume this result is in kelvin.
-		double temperatureK = (ahz + TempF) * aic;
+		double temperatureK = (RankineOffset + TempF) * KelvinPerFahrenheitDegree;
 		double boilingRatio = 373.16 / temperatureK;
 		double ratioOffset = boilingRatio - 1.0;
 		// Goff-Gratch style water vapour pressure: 0.43429448190325176 is log10(e), so Math.Log

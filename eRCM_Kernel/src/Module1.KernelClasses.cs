@@ -284,8 +284,9 @@ unsafe internal partial class Module1
 
     /// <summary>
     /// Compressibility factor Z at reduced density d and temperature t for the selected mix. It
-    /// always writes t into the per-mix cached temperature slot, but calls ComputeMixTerms only when t differs
-    /// from that cached value, so temperature-dependent terms are reused across density iterations.
+    /// always writes t into the per-mix cached temperature slot, but calls ComputeMixTerms only
+    /// when t differs from that cached value, so temperature-dependent terms are reused across
+    /// density iterations.
     /// </summary>
     internal static double CompressibilityFactor(classZMethods* a, double d, double t)
     {
